@@ -1,0 +1,125 @@
+''' <summary>
+''' Holds the same fields as Pacient and also belongs to a PacientList, but has no Update. The
+''' IsNew, IsEdit and IsDeleted flags are only stored here, and nothing in this class writes them to
+''' the database.
+''' </summary>
+Public Class Person
+
+    Private mvarRC As String
+    Private mvarPrijmeni As String
+    Private mvarJmeno As String
+    Private mvarCP As String
+    Private mvarUlice As String
+    Private mvarMesto As String
+    Private mvarPSC As String
+
+
+    Private mvarIsNew As Boolean        ' local copy
+    Private mvarIsEdit As Boolean       ' local copy
+    Private mvarIsDeleted As Boolean    ' local copy
+    Private mvarParent As PacientList    ' local copy
+
+    ' ****************************************
+    '  Parent property code
+    ' ****************************************
+    Public Property Parent() As PacientList
+        Get
+            Parent = mvarParent
+        End Get
+        Set(ByVal vData As PacientList)
+            ' Parent can be assigned once. A second assignment raises a run-time error, even with
+            ' the same list.
+            If mvarParent Is Nothing Then mvarParent = vData Else Err.Raise(-2147189360, , "Parent property is read-only")
+        End Set
+    End Property
+    Public ReadOnly Property Dirty() As Boolean
+        Get
+            ' True while any of the three flags is set.
+            If mvarIsEdit Or mvarIsNew Or mvarIsDeleted Then
+                Dirty = True
+            Else
+                Dirty = False
+            End If
+        End Get
+    End Property
+    Public Property IsEdit() As Boolean
+        Get
+            IsEdit = mvarIsEdit
+        End Get
+        Set(ByVal value As Boolean)
+            mvarIsEdit = value
+        End Set
+    End Property
+    Public Property IsNew() As Boolean
+        Get
+            IsNew = mvarIsNew
+        End Get
+        Set(ByVal value As Boolean)
+            mvarIsNew = value
+        End Set
+    End Property
+    Public Property IsDeleted() As Boolean
+        Get
+            IsDeleted = mvarIsDeleted
+        End Get
+        Set(ByVal value As Boolean)
+            mvarIsDeleted = value
+        End Set
+    End Property
+    Public Property RC() As String
+        Get
+            RC = mvarRC
+        End Get
+        Set(ByVal value As String)
+            mvarRC = value
+        End Set
+    End Property
+    Public Property Jmeno() As String
+        Get
+            Jmeno = mvarJmeno
+        End Get
+        Set(ByVal value As String)
+            mvarJmeno = value
+        End Set
+    End Property
+    Public Property Prijmeni() As String
+        Get
+            Prijmeni = mvarPrijmeni
+        End Get
+        Set(ByVal value As String)
+            mvarPrijmeni = value
+        End Set
+    End Property
+    Public Property CP() As String
+        Get
+            CP = mvarCP
+        End Get
+        Set(ByVal value As String)
+            mvarCP = value
+        End Set
+    End Property
+    Public Property Ulice() As String
+        Get
+            Ulice = mvarUlice
+        End Get
+        Set(ByVal value As String)
+            mvarUlice = value
+        End Set
+    End Property
+    Public Property Mesto() As String
+        Get
+            Mesto = mvarMesto
+        End Get
+        Set(ByVal value As String)
+            mvarMesto = value
+        End Set
+    End Property
+    Public Property PSC() As String
+        Get
+            PSC = mvarPSC
+        End Get
+        Set(ByVal value As String)
+            mvarPSC = value
+        End Set
+    End Property
+End Class

@@ -1,0 +1,3 @@
+Public Class ReportDocument
+    Inherits System.Drawing.Printing.PrintDocument
+End Class

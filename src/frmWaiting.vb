@@ -1,0 +1,6 @@
+''' <summary>
+''' Formulář oznamující uživateli doběh nějaké delší operace.
+''' </summary>
+Public Class frmWaiting
+
+End Class
