@@ -1,4 +1,4 @@
-Imports System.Collections
+﻿Imports System.Collections
 Imports System.ComponentModel
 
 ''' <summary>
@@ -16,6 +16,15 @@ Public Class CompanyList
 
 
     Public Event RecordsCountChanged()
+
+    ''' <summary>
+    ''' Codes that Sort takes. Sort has no code for Prijmeni, so that order stays as it is.
+    ''' </summary>
+    Enum CompanyListSortedBy
+        Nazev = 0
+        RodneCislo = 1
+        Prijmeni = 5
+    End Enum
 
     Enum CompanyListFindBy
         Nazev

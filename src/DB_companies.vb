@@ -5,7 +5,7 @@ Imports FirebirdSql.Data.FirebirdClient
 ''' </summary>
 Public Class DB_companies
     Private oFbDataAdapter As FbDataAdapter
-    Private DB_filename As String = Application.StartupPath & "\DB\LABORATOR.GDB"
+    Private DB_filename As String = Application.StartupPath & "/DB/LABORATOR.GDB"
     Private oFbConnection As New FbConnection("clientlibrary=fbembed.dll;pooling=False;Database=" & DB_filename & ";User=SYSDBA;Password=PASSWORD_PLACEHOLDER;ServerType=1;")
     Public Function Update(ByRef mId As String, _
                            ByRef mFirma As String, _

@@ -6,7 +6,7 @@ Imports FirebirdSql.Data.FirebirdClient
 Public Class DB_faktura
 
     Dim oFbDataAdapter As FbDataAdapter
-    Dim DB_filename As String = Application.StartupPath + "\DB\LABORATOR.GDB"
+    Dim DB_filename As String = Application.StartupPath + "/DB/LABORATOR.GDB"
     ''' <summary>
     ''' ServerType=1 with fbembed.dll opens the database file in-process. Pooling is off, so Close
     ''' really releases the file.

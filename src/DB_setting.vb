@@ -5,7 +5,7 @@ Imports FirebirdSql.Data.FirebirdClient
 ''' </summary>
 Public Class DB_setting
     Dim oFbDataAdapter As FbDataAdapter
-    Dim DB_filename As String = Application.StartupPath + "\DB\LABORATOR.GDB"
+    Dim DB_filename As String = Application.StartupPath + "/DB/LABORATOR.GDB"
     Dim oFbConnection As New FbConnection("clientlibrary=fbembed.dll;pooling=False;Database=" + DB_filename + ";User=SYSDBA;Password=YOUR_PASSWORD;ServerType=1;")
 
     ''' <summary>

@@ -5,7 +5,7 @@ Imports FirebirdSql.Data.FirebirdClient
 ''' </summary>
 Public Class DB_vyrobek
     Private oFbDataAdapter As FbDataAdapter
-    Private DB_filename As String = Application.StartupPath & "\DB\LABORATOR.GDB"
+    Private DB_filename As String = Application.StartupPath & "/DB/LABORATOR.GDB"
     ''' <summary>
     ''' ServerType=1 runs Firebird embedded from fbembed.dll against the database file in the DB
     ''' folder next to the executable. Pooling is off, so Close ends the session.

@@ -7,7 +7,7 @@ Imports FirebirdSql.Data.FirebirdClient
 ''' </summary>
 Public Class DB_zakazka
     Private oFbDataAdapter As FbDataAdapter
-    Private DB_filename As String = Application.StartupPath & "\DB\LABORATOR.GDB"
+    Private DB_filename As String = Application.StartupPath & "/DB/LABORATOR.GDB"
     ''' <summary>
     ''' ServerType=1 selects the embedded Firebird server loaded from fbembed.dll. The database file
     ''' is expected in the DB folder beside the executable.

@@ -212,8 +212,8 @@ Public Class frmStart
     End Sub
 
     Private Sub OProgramuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OProgramuToolStripMenuItem.Click
-        Dim oForm As frmOProgramuLabor
-        oForm = New frmOProgramuLabor
+        Dim oForm As frmOProgramu
+        oForm = New frmOProgramu
         oForm.ShowDialog(Me)
     End Sub
 
