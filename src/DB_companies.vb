@@ -89,7 +89,7 @@ Public Class DB_companies
         Try
             oFbCommand.Connection = oFbConnection
             oFbConnection.Open()
-            ' The code is padded to four digits here only. The value returned below is not padded.
+            ' The code is padded to four digits, and returned so.
             oFbCommand.CommandText = "insert into ZAKAZNICI (ZAKAZNIK_KOD,FIRMA,JMENO,PRIJMENI,ULICE,CP,MESTO,PSC,ICO,DIC,TELEFON,NAVRHOVANY_TEXT_FAKTURY) " & _
                                    "values ('" & NewCode.ToString().PadLeft(4, "0"c) & _
                                    "',@FIRMA" & _
@@ -119,9 +119,7 @@ Public Class DB_companies
         Finally
             oFbConnection.Close()
         End Try
-        ' The returned code is unpadded, for example "42". Delete pads it back, but Update and
-        ' GetZakaznikByID use the id exactly as given.
-        Return CStr(NewCode)
+        Return NewCode.ToString().PadLeft(4, "0"c)
     End Function
     Public Function Delete(ByRef mId As String) As Boolean
         Dim oFbCommand As New FbCommand()

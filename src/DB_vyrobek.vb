@@ -62,10 +62,10 @@ Public Class DB_vyrobek
                                    "values ('" & CType(mID, Double).ToString & _
                                    "','" & IIf(mRabat, "", "*") & _
                                    "',@NAZEV" & _
-                                   ",'" & mCenaStanov.ToString & _
-                                   "','" & mCenaUnie.ToString & _
-                                   "','" & mCenaPriv.ToString & _
-                                   "','" & mCenaMaterial.ToString & _
+                                   ",'" & Replace(mCenaStanov.ToString, ",", ".") & _
+                                   "','" & Replace(mCenaUnie.ToString, ",", ".") & _
+                                   "','" & Replace(mCenaPriv.ToString, ",", ".") & _
+                                   "','" & Replace(mCenaMaterial.ToString, ",", ".") & _
                                    "')"
             oFbCommand.Parameters.AddWithValue("@NAZEV", If(mNazev, ""))
             oFbCommand.ExecuteNonQuery()

@@ -153,7 +153,7 @@ Partial Class frmVyrobky
         '
         'CenaMater
         '
-        Me.CenaMater.DataPropertyName = "CenaMater"
+        Me.CenaMater.DataPropertyName = "CenaMaterial"
         Me.CenaMater.FillWeight = 90.0!
         Me.CenaMater.HeaderText = "Cena mater."
         Me.CenaMater.Name = "CenaMater"
