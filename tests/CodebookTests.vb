@@ -1,0 +1,99 @@
+Imports Laborator
+
+''' <summary>
+''' The four codebooks as their detail forms use them: flags set, Update, list reloaded.
+''' </summary>
+Public Class CodebookTests
+    Public Sub New()
+        TestDb.Fresh()
+    End Sub
+
+    <Fact>
+    Public Sub ProductsAreAddedEditedAndDeleted()
+        Dim list As New VyrobekList
+        For Each id As String In {"1", "2"}
+            Dim v As New Vyrobek With {.ID = id, .Nazev = "Korunka " & id, .CenaStanov = 100, .IsNew = True}
+            v.Parent = list
+            v.Update()
+        Next
+        list(0).Nazev = "Můstek"
+        list(0).CenaMaterial = 12.5
+        list(0).IsEdit = True
+        list(0).Update()
+        list(1).IsDeleted = True
+        list(1).Update()
+
+        Dim reloaded As VyrobekList = New VyrobekEng().GetAll()
+        Assert.Equal(1, reloaded.Count)
+        Assert.Equal("Můstek", reloaded(0).Nazev)
+        Assert.Equal(12.5, reloaded(0).CenaMaterial)
+    End Sub
+
+    <Fact>
+    Public Sub ProductWithDecimalPriceIsInsertedInCzechCulture()
+        Assert.True(New DB_vyrobek().Insert("7", True, "Inlay", 12.5, 1.25, 3.75, 0.5))
+        Dim v As Vyrobek = New VyrobekEng().GetVyrobekByID("7")
+        Assert.Equal({12.5, 1.25, 3.75, 0.5}, {v.CenaStanov, v.CenaUnie, v.CenaPriv, v.CenaMaterial})
+    End Sub
+
+    <Fact>
+    Public Sub CompaniesAreAddedEditedAndDeleted()
+        Dim list As New CompanyList
+        For Each name As String In {"Zubní klinika Šťastná", "MUDr. Dvořák"}
+            Dim c As New Company With {.Nazev = name, .Sidlo_firmy_obec = "Brno", .IsNew = True}
+            c.Parent = list
+            c.Update()
+        Next
+        Assert.Equal("0001", list.Item(0).id)
+
+        ' A customer created in this session is edited through the id its insert returned.
+        list.Item(0).Sidlo_firmy_obec = "Plzeň"
+        list.Item(0).IsEdit = True
+        list.Item(0).Update()
+        list.Item(1).IsDeleted = True
+        list.Item(1).Update()
+
+        Dim reloaded As CompanyList = New CompanyEng().GetZakazniciAll(True)
+        Assert.Equal(1, reloaded.Count)
+        Assert.Equal("Plzeň", reloaded.Item(0).Sidlo_firmy_obec)
+    End Sub
+
+    <Fact>
+    Public Sub PatientsAreAddedEditedAndDeleted()
+        Dim list As New PacientList
+        For Each rc As String In {"8001011234", "9002022345"}
+            Dim p As New Pacient With {.RC = rc, .Prijmeni = "Novák", .Jmeno = "Jiří", .IsNew = True}
+            p.Parent = list
+            p.Update()
+        Next
+        list(1).Prijmeni = "Černá"
+        list(1).IsEdit = True
+        list(1).Update()
+        list(0).IsDeleted = True
+        list(0).Update()
+
+        Dim reloaded As PacientList = New PacientEng().GetPacientsAll()
+        Assert.Equal(1, reloaded.Count)
+        Assert.Equal("Černá", reloaded(0).Prijmeni)
+        Assert.Equal("Černá", New PacientEng().GetPacientByRC(9002022345).Prijmeni)
+    End Sub
+
+    <Fact>
+    Public Sub TechniciansAreAddedEditedAndDeleted()
+        Dim list As New TechnikList
+        For Each id As String In {"1", "2"}
+            Dim t As New Technik With {.ID = id, .Prijmeni = "Svoboda", .Jmeno = "Petr", .IsNew = True}
+            t.Parent = list
+            t.Update()
+        Next
+        list(0).Jmeno = "Lukáš"
+        list(0).IsEdit = True
+        list(0).Update()
+        list(1).IsDeleted = True
+        list(1).Update()
+
+        Dim reloaded As TechnikList = New TechnikEng().GetTechnikAll()
+        Assert.Equal(1, reloaded.Count)
+        Assert.Equal("Lukáš", reloaded(0).Jmeno)
+    End Sub
+End Class
