@@ -34,15 +34,19 @@ Public Class DB_material
         Dim command As New FbCommand()
 
         Dim dsItem As New DataSet()
-        ' MAX returns a single row, so newId is set once to the highest MATERIAL_ID plus one.
-        ' Unlike the order-item insert, there is no IsNumeric check on that value here.
+        ' MAX returns a single row, so newId is set once to the highest MATERIAL_ID plus one, or
+        ' to 1 when MAX is NULL on an empty table.
         Me.oFbDataAdapter = New FbDataAdapter("select MAX(MATERIAL_ID) from MATERIAL", oFbConnection)
         dsItem.Tables.Add("Material")
         oFbDataAdapter.Fill(dsItem, "Material")
 
         rows = dsItem.Tables(0).Select(Nothing, Nothing, DataViewRowState.CurrentRows)
         For Each row As DataRow In rows
-            newId = CLng(row(0) + 1)
+            If row(0) Is DBNull.Value Then
+                newId = 1
+            Else
+                newId = CLng(row(0) + 1)
+            End If
         Next
 
         Try

@@ -113,12 +113,12 @@ Public Class Material
 
         If Me.IsNew Then
             Try
-                If Not oDB.Insert(Me.Cena, Me.MJ, Me.Nazev) Then
-                    'vrati ID
+                'vrati ID
+                Me.ID = oDB.Insert(Me.Cena, Me.MJ, Me.Nazev)
+                If CType(Me.ID, Double) < 0 Then
                     MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, "Chyba aplikace !")
                 Else
-                    ' Parent must already be set. Insert passes no ID, so ID is not filled in
-                    ' here.
+                    ' Parent must already be set.
                     Me.Parent.Add(Me, True)
                     Me.IsNew = False
                 End If

@@ -33,9 +33,6 @@ Partial Class frmMaterial
         Me.Prijmeni = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Jmeno = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Ulice = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Mesto = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.CP = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.PSC = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ToolStrip1.SuspendLayout()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -97,7 +94,7 @@ Partial Class frmMaterial
         Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AllowUserToDeleteRows = False
         Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.RodneCislo, Me.Prijmeni, Me.Jmeno, Me.Ulice, Me.Mesto, Me.CP, Me.PSC})
+        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.RodneCislo, Me.Prijmeni, Me.Jmeno, Me.Ulice})
         Me.DataGridView1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridView1.Location = New System.Drawing.Point(0, 25)
         Me.DataGridView1.MultiSelect = False
@@ -109,52 +106,31 @@ Partial Class frmMaterial
         '
         'RodneCislo
         '
-        Me.RodneCislo.DataPropertyName = "RC"
-        Me.RodneCislo.HeaderText = "Rodne číslo"
+        Me.RodneCislo.DataPropertyName = "ID"
+        Me.RodneCislo.HeaderText = "ID"
         Me.RodneCislo.Name = "RodneCislo"
         Me.RodneCislo.ReadOnly = True
         '
         'Prijmeni
         '
-        Me.Prijmeni.DataPropertyName = "Prijmeni"
-        Me.Prijmeni.HeaderText = "Příjmení"
+        Me.Prijmeni.DataPropertyName = "Nazev"
+        Me.Prijmeni.HeaderText = "Název"
         Me.Prijmeni.Name = "Prijmeni"
         Me.Prijmeni.ReadOnly = True
         '
         'Jmeno
         '
-        Me.Jmeno.DataPropertyName = "Jmeno"
-        Me.Jmeno.HeaderText = "Jméno"
+        Me.Jmeno.DataPropertyName = "MJ"
+        Me.Jmeno.HeaderText = "MJ"
         Me.Jmeno.Name = "Jmeno"
         Me.Jmeno.ReadOnly = True
         '
         'Ulice
         '
-        Me.Ulice.DataPropertyName = "Ulice"
-        Me.Ulice.HeaderText = "Ulice"
+        Me.Ulice.DataPropertyName = "Cena"
+        Me.Ulice.HeaderText = "Cena"
         Me.Ulice.Name = "Ulice"
         Me.Ulice.ReadOnly = True
-        '
-        'Mesto
-        '
-        Me.Mesto.DataPropertyName = "Mesto"
-        Me.Mesto.HeaderText = "Město"
-        Me.Mesto.Name = "Mesto"
-        Me.Mesto.ReadOnly = True
-        '
-        'CP
-        '
-        Me.CP.DataPropertyName = "CP"
-        Me.CP.HeaderText = "Č.P."
-        Me.CP.Name = "CP"
-        Me.CP.ReadOnly = True
-        '
-        'PSC
-        '
-        Me.PSC.DataPropertyName = "PSC"
-        Me.PSC.HeaderText = "PSČ"
-        Me.PSC.Name = "PSC"
-        Me.PSC.ReadOnly = True
         '
         'frmMaterial
         '
@@ -185,7 +161,4 @@ Partial Class frmMaterial
     Friend WithEvents Prijmeni As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Jmeno As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Ulice As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Mesto As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents CP As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents PSC As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class

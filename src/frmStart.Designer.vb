@@ -30,6 +30,7 @@ Partial Class frmStart
         Me.FirmyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PacientiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TechniciToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MaterialToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NastaveníToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NastaveníProgramuToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpravaNekonzistencíToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -78,7 +79,7 @@ Partial Class frmStart
         '
         'ČíselníkyToolStripMenuItem
         '
-        Me.ČíselníkyToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VýrobkyToolStripMenuItem1, Me.FirmyToolStripMenuItem, Me.PacientiToolStripMenuItem, Me.TechniciToolStripMenuItem})
+        Me.ČíselníkyToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VýrobkyToolStripMenuItem1, Me.FirmyToolStripMenuItem, Me.PacientiToolStripMenuItem, Me.TechniciToolStripMenuItem, Me.MaterialToolStripMenuItem})
         Me.ČíselníkyToolStripMenuItem.Name = "ČíselníkyToolStripMenuItem"
         Me.ČíselníkyToolStripMenuItem.Size = New System.Drawing.Size(66, 20)
         Me.ČíselníkyToolStripMenuItem.Text = "Číselníky"
@@ -106,6 +107,12 @@ Partial Class frmStart
         Me.TechniciToolStripMenuItem.Name = "TechniciToolStripMenuItem"
         Me.TechniciToolStripMenuItem.Size = New System.Drawing.Size(119, 22)
         Me.TechniciToolStripMenuItem.Text = "Technici"
+        '
+        'MaterialToolStripMenuItem
+        '
+        Me.MaterialToolStripMenuItem.Name = "MaterialToolStripMenuItem"
+        Me.MaterialToolStripMenuItem.Size = New System.Drawing.Size(119, 22)
+        Me.MaterialToolStripMenuItem.Text = "Materiál"
         '
         'NastaveníToolStripMenuItem
         '
@@ -371,6 +378,7 @@ Partial Class frmStart
     Friend WithEvents DatumDokonceni As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Cena As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents TechniciToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MaterialToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OProgramuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ReportyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ObratFirmyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

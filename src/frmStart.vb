@@ -211,6 +211,12 @@ Public Class frmStart
         oForm.ShowDialog(Me)
     End Sub
 
+    Private Sub MaterialToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaterialToolStripMenuItem.Click
+        Dim oForm As frmMaterial
+        oForm = New frmMaterial
+        oForm.ShowDialog(Me)
+    End Sub
+
     Private Sub OProgramuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OProgramuToolStripMenuItem.Click
         Dim oForm As frmOProgramu
         oForm = New frmOProgramu
