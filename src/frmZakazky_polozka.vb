@@ -219,7 +219,7 @@ Public Class frmZakazky_polozka
 
     Private Sub cmdZadejPolozkuZakazky_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZadejPolozkuZakazky.Click
         LoadFromForm(oZakazka)
-        If oZakazka.PacientRC = "" Then
+        If oZakazka.PacientRC = 0 Then
             MsgBox("Není zadán pacient !!!")
             Exit Sub
         End If
