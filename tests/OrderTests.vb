@@ -1,0 +1,167 @@
+Imports Laborator
+
+''' <summary>
+''' The order jobs of frmStart and frmZakazky_polozka, run through Zakazka, PolozkaZakazky,
+''' ZakazkaEng and ZakazkaList the way those forms join them (their MsgBox paths left out).
+''' </summary>
+Public Class OrderTests
+    Private ReadOnly kral As New Pacient With {.RC = "8001011234", .Jmeno = "Adam", .Prijmeni = "Kral"}
+    Private ReadOnly mala As New Pacient With {.RC = "9002022345", .Jmeno = "Eva", .Prijmeni = "Mala"}
+
+    Public Sub New()
+        TestDb.Fresh()
+    End Sub
+
+    ''' <summary>frmStart New, the three pickers, then "Zadej položky zakázky" (order 2026000n).</summary>
+    Private Function NewOrder(ByVal kod As String, ByVal firma As String, ByVal p As Pacient, ByVal technikID As String, ByVal prijmeni As String) As Zakazka
+        Dim o As New Zakazka With {.IsNew = True, .Stav = 0, .Parent = New ZakazkaList}
+        o.Zakaznik = New Company With {.id = kod, .Nazev = firma}
+        o.Pacient = p
+        o.PacientRC = p.RC
+        o.PacientJmeno = p.Prijmeni & " " & p.Jmeno
+        o.Technik = New Technik With {.ID = technikID, .Jmeno = "Jan", .Prijmeni = prijmeni}
+        o.TechnikID = o.Technik.ID
+        o.TechnikJmeno = o.Technik.Prijmeni & " " & o.Technik.Jmeno
+        o.DatumZadani = Today
+        o.DatumDokonceni = Today
+        o.Update()
+        o.IsEdit = True
+        Return o
+    End Function
+
+    ''' <summary>frmPolozkaZakazky_polozka in Novy mode, then the order total as frmZakazky_polozka sums it.</summary>
+    Private Sub AddItem(ByVal o As Zakazka, ByVal items As PolozkaZakazkyList, ByVal vyrobek As String, ByVal cenaMJ As Double, ByVal pocet As Double)
+        Dim p As New PolozkaZakazky With {.IsNew = True, .Parent = items, .ZakazkaID = o.ID}
+        p.VyrobekID = vyrobek
+        p.Nazev_vyrobku = "Vyrobek " & vyrobek
+        p.CenaMJ = cenaMJ
+        p.PocetMJ = pocet
+        p.Update()
+        o.Cena = 0
+        For Each tmpItem As Object In items
+            o.Cena += tmpItem.Cena
+        Next
+    End Sub
+
+    ''' <summary>frmZakazky_polozka.cmdOK_Click in Delete mode.</summary>
+    Private Sub DeleteOrder(ByVal o As Zakazka)
+        Dim items As PolozkaZakazkyList = o.PolozkyZakazky
+        While items.Count > 0
+            Dim p As PolozkaZakazky = items.NextItem
+            p.IsDeleted = True
+            p.Update()
+        End While
+        Dim s As New Setting
+        s.LoadSetting()
+        If o.ID = s.CisloStitku Then
+            s.CisloStitku = s.CisloStitku - 1
+            s.SaveSetting()
+        End If
+        o.IsDeleted = True
+        o.Update()
+    End Sub
+
+    Private Function Stitek() As Integer
+        Dim s As New Setting
+        s.LoadSetting()
+        Return s.CisloStitku
+    End Function
+
+    <Fact>
+    Public Sub OrderIsStoredWithTwoItemsAndReadBackWithTheirSumAsPrice()
+        Dim o As Zakazka = NewOrder("0001", "Alfa Dent", kral, "T1", "Novak")
+        Dim items As New PolozkaZakazkyList
+        AddItem(o, items, "101", 1200, 2)
+        AddItem(o, items, "102", 2500.5, 1)
+        o.Update()
+
+        Dim back As Zakazka = New ZakazkaEng().GetAll().Item(0)
+        Assert.Equal("20260001", back.ID)
+        Assert.Equal(4900.5, back.Cena)
+        Assert.Equal("0001", back.ZakaznikID)
+        Assert.Equal("Alfa Dent", back.Firma)
+        Assert.Equal("8001011234", back.PacientRC)
+        Assert.Equal("Kral Adam", back.PacientJmeno)
+        Assert.Equal("Novak Jan", back.TechnikJmeno)
+        Assert.Equal(2, back.PolozkyZakazky.Count)
+        Assert.Equal(2400.0, back.PolozkyZakazky.Item(0).Cena)
+        Assert.Equal(2500.5, back.PolozkyZakazky.Item(1).Cena)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheItemsAndStepsTheLabelBackOnlyForTheNewestOrder()
+        AddItem(NewOrder("0001", "Alfa Dent", kral, "T1", "Novak"), New PolozkaZakazkyList, "101", 1200, 1)
+        Dim second As Zakazka = NewOrder("0002", "Beta Smile", mala, "T2", "Svoboda")
+        Dim items As New PolozkaZakazkyList
+        AddItem(second, items, "101", 1200, 1)
+        AddItem(second, items, "102", 2500, 1)
+        second.Update()
+        Assert.Equal(20260002, Stitek())
+
+        Dim list As ZakazkaList = New ZakazkaEng().GetAll()
+        DeleteOrder(list.Item(1))
+        Assert.Equal(20260002, Stitek())
+        DeleteOrder(list.Item(0))
+        Assert.Equal(20260001, Stitek())
+
+        Assert.Equal(0, list.Count)
+        Assert.Equal(0, New ZakazkaEng().GetAll().Count)
+        Assert.Equal(0, New PolozkaZakazkyEng().GetPolozkyZakazkyAll().Count)
+        Assert.Equal("20260002", NewOrder("0001", "Alfa Dent", kral, "T1", "Novak").ID)
+    End Sub
+
+    <Fact>
+    Public Sub EachSearchBoxFindsTheOrderTyped()
+        NewOrder("0001", "Alfa Dent", kral, "T1", "Novak")
+        NewOrder("0002", "Beta Smile", mala, "T2", "Svoboda")
+        Dim list As ZakazkaList = New ZakazkaEng().GetAll()
+
+        ' As frmStart's four TextChanged handlers: sort by the searched field, then Find.
+        Dim texts() As String = {"20260001", "alfa", "Novak", "kral a"}
+        Dim fields() As ZakazkaList.ZakazkaListFindBy = {ZakazkaList.ZakazkaListFindBy.ID, ZakazkaList.ZakazkaListFindBy.Firma, _
+                                                         ZakazkaList.ZakazkaListFindBy.Pracovnik, ZakazkaList.ZakazkaListFindBy.Pacient}
+        For s As Integer = 0 To 3
+            If list.SortedBy <> fields(s) Then list.Sort(CStr(CInt(fields(s))))
+            Dim i As Integer = list.Find(texts(s), fields(s))
+            Assert.True(i > -1, "not found: " & texts(s))
+            Assert.Equal("20260001", list.Item(i).ID)
+        Next
+        Assert.Equal(-1, list.Find("Kralova", ZakazkaList.ZakazkaListFindBy.Pacient))
+    End Sub
+
+    <Fact>
+    Public Sub RepairFillsTheMissingPatientNameFromThePatientRecord()
+        Dim p As New Pacient With {.IsNew = True, .Parent = New PacientList, .RC = kral.RC, .Jmeno = "Adam", .Prijmeni = "Kral"}
+        p.Update()
+        Dim o As Zakazka = NewOrder("0001", "Alfa Dent", kral, "T1", "Novak")
+        o.PacientJmeno = Nothing
+        o.Update()
+        Assert.Null(New ZakazkaEng().GetAll().Item(0).PacientJmeno)
+
+        ' Systém -> Oprava nekonzistencí (frmStart.OpravaNekonzistencíToolStripMenuItem_Click).
+        Dim oPacEng As New PacientEng
+        For Each oZak As Zakazka In New ZakazkaEng().GetAll()
+            If oZak.PacientJmeno = "" Then
+                Dim oPac As Pacient = oPacEng.GetPacientByRC(oZak.PacientRC)
+                oZak.PacientJmeno = oPac.Prijmeni & " " & oPac.Jmeno
+                oZak.IsEdit = True
+                oZak.Update()
+            End If
+        Next
+
+        Assert.Equal("Kral Adam", New ZakazkaEng().GetAll().Item(0).PacientJmeno)
+    End Sub
+
+    <Fact>
+    Public Sub NewOrderWithoutPatientMeetsTheFormsRefusalCheck()
+        ' frmZakazky_polozka.cmdZadejPolozkuZakazky refuses ("Není zadán pacient !!!") when
+        ' PacientRC = 0; a chosen patient passes it.
+        Dim o As New Zakazka With {.IsNew = True, .Stav = 0, .Parent = New ZakazkaList}
+        o.Zakaznik = New Company With {.id = "0001", .Nazev = "Alfa Dent"}
+        o.TechnikID = "T1"
+        Assert.True(o.PacientRC = 0)
+        o.Pacient = kral
+        o.PacientRC = o.Pacient.RC
+        Assert.False(o.PacientRC = 0)
+    End Sub
+End Class
