@@ -43,22 +43,13 @@ Public Class OrderTests
         Next
     End Sub
 
-    ''' <summary>frmZakazky_polozka.cmdOK_Click in Delete mode.</summary>
+    ''' <summary>frmZakazky_polozka's OK in Delete mode, as frmStart opens it.</summary>
     Private Sub DeleteOrder(ByVal o As Zakazka)
-        Dim items As PolozkaZakazkyList = o.PolozkyZakazky
-        While items.Count > 0
-            Dim p As PolozkaZakazky = items.NextItem
-            p.IsDeleted = True
-            p.Update()
-        End While
-        Dim s As New Setting
-        s.LoadSetting()
-        If o.ID = s.CisloStitku Then
-            s.CisloStitku = s.CisloStitku - 1
-            s.SaveSetting()
-        End If
-        o.IsDeleted = True
-        o.Update()
+        Dim f As frmZakazky_polozka = TestDb.Bare(Of frmZakazky_polozka)()
+        f.Rezim = frmZakazky_polozka.Rezimy.Delete
+        f.oZakazka = o
+        f.oPolozkaZakazkyList = o.PolozkyZakazky
+        TestDb.Click(f, "cmdOK_Click")
     End Sub
 
     Private Function Stitek() As Integer
@@ -138,30 +129,9 @@ Public Class OrderTests
         o.Update()
         Assert.Null(New ZakazkaEng().GetAll().Item(0).PacientJmeno)
 
-        ' Systém -> Oprava nekonzistencí (frmStart.OpravaNekonzistencíToolStripMenuItem_Click).
-        Dim oPacEng As New PacientEng
-        For Each oZak As Zakazka In New ZakazkaEng().GetAll()
-            If oZak.PacientJmeno = "" Then
-                Dim oPac As Pacient = oPacEng.GetPacientByRC(oZak.PacientRC)
-                oZak.PacientJmeno = oPac.Prijmeni & " " & oPac.Jmeno
-                oZak.IsEdit = True
-                oZak.Update()
-            End If
-        Next
+        ' Systém -> Oprava nekonzistencí.
+        TestDb.Click(TestDb.Bare(Of frmStart)(), "OpravaNekonzistencíToolStripMenuItem_Click")
 
         Assert.Equal("Kral Adam", New ZakazkaEng().GetAll().Item(0).PacientJmeno)
-    End Sub
-
-    <Fact>
-    Public Sub NewOrderWithoutPatientMeetsTheFormsRefusalCheck()
-        ' frmZakazky_polozka.cmdZadejPolozkuZakazky refuses ("Není zadán pacient !!!") when
-        ' PacientRC = 0; a chosen patient passes it.
-        Dim o As New Zakazka With {.IsNew = True, .Stav = 0, .Parent = New ZakazkaList}
-        o.Zakaznik = New Company With {.id = "0001", .Nazev = "Alfa Dent"}
-        o.TechnikID = "T1"
-        Assert.True(o.PacientRC = 0)
-        o.Pacient = kral
-        o.PacientRC = o.Pacient.RC
-        Assert.False(o.PacientRC = 0)
     End Sub
 End Class

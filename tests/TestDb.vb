@@ -16,6 +16,21 @@ Public Module TestDb
         Isql("-user SYSDBA -i """ & sql & """ """ & gdb & """", "")
     End Sub
 
+    ''' <summary>
+    ''' A form whose constructor has not run (so no X display is needed), for calling the handlers
+    ''' that use no controls, as the program's buttons and menus call them.
+    ''' </summary>
+    Public Function Bare(Of T)() As T
+        Dim o As Object = System.Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(T))
+        GC.SuppressFinalize(o)
+        Return o
+    End Function
+
+    Public Sub Click(ByVal form As Object, ByVal handler As String)
+        form.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(form, {Nothing, EventArgs.Empty})
+    End Sub
+
     Private Sub Isql(ByVal args As String, ByVal input As String)
         Dim p As New Process()
         p.StartInfo = New ProcessStartInfo("isql-fb", "-q " & args)
