@@ -36,6 +36,7 @@ Public Class C_PageLabelsEng
                     .PageSizeWidth = CInt(tmpRadkaZakazniku.Item("PageSizeWidth"))
                     .PageSizeHeight = CInt(tmpRadkaZakazniku.Item("PageSizeHeight"))
                     .LeftCornerDistanc = CInt(tmpRadkaZakazniku.Item("LeftCornerDistanc"))
+                    .UpCornerDistanc = CInt(tmpRadkaZakazniku.Item("UpCornerDistanc"))
                     .ColumnsDistanc = CInt(tmpRadkaZakazniku.Item("ColumnsDistanc"))
                     .RowsDistanc = CInt(tmpRadkaZakazniku.Item("RowsDistanc"))
                     .ColumnsCount = CInt(tmpRadkaZakazniku.Item("ColumnsCount"))

@@ -136,6 +136,9 @@ Public Class DBPagesLabel
         oRow("PageLabelsFont") = SerializeFontObject(New Font("Arial", 12, FontStyle.Bold))
 
         oDataSet.WriteXml(DBListPagesLabels_filename)
+        ' Drops the added row from memory once it is on disk, so the next ReadXml does not list it
+        ' twice.
+        oDataSet.RejectChanges()
     End Sub
 
     ''' <summary>
