@@ -130,10 +130,8 @@ Public Class frmLabels
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
-        ' End stops the program without the usual form closing, so settings are saved here first.
-        Me.SaveSettings()
-
-        End
+        ' Closing the form saves the settings in FormClosing.
+        Me.Close()
     End Sub
 
     Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
@@ -237,7 +235,9 @@ Public Class frmLabels
             MsgBox("It is Last template !!!", MsgBoxStyle.Information)
 
         Else
-            Me.oSeznamSablon.Remove(Me.cbTemplates.SelectedItem)
+            Me.oSeznamSablon.Remove(CType(Me.cbTemplates.SelectedItem, C_PageLabels))
+            ' Under Mono the combo can be left without a selection, which saving needs.
+            If Me.cbTemplates.SelectedIndex < 0 Then Me.cbTemplates.SelectedIndex = 0
 
         End If
     End Sub

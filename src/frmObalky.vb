@@ -240,7 +240,9 @@ Public Class frmObalky
             MsgBox("It is Last template !!!", MsgBoxStyle.Information)
             Exit Sub
         End If
-        oSeznamEnvelopes.Remove(cbEnvelopes.SelectedItem)
+        oSeznamEnvelopes.Remove(CType(cbEnvelopes.SelectedItem, C_Envelope))
+        ' Under Mono the combo can be left without a selection, which Save needs.
+        If cbEnvelopes.SelectedIndex < 0 Then cbEnvelopes.SelectedIndex = 0
     End Sub
 
     ''' <summary>

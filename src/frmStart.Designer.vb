@@ -37,6 +37,7 @@ Partial Class frmStart
         Me.ReportyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ObratFirmyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ObratyTechnikůToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TiskŠtítkůToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.NewToolStripButton = New System.Windows.Forms.ToolStripButton()
         Me.OpenToolStripButton = New System.Windows.Forms.ToolStripButton()
@@ -134,7 +135,7 @@ Partial Class frmStart
         '
         'ReportyToolStripMenuItem
         '
-        Me.ReportyToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ObratFirmyToolStripMenuItem, Me.ObratyTechnikůToolStripMenuItem})
+        Me.ReportyToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ObratFirmyToolStripMenuItem, Me.ObratyTechnikůToolStripMenuItem, Me.TiskŠtítkůToolStripMenuItem})
         Me.ReportyToolStripMenuItem.Name = "ReportyToolStripMenuItem"
         Me.ReportyToolStripMenuItem.Size = New System.Drawing.Size(60, 20)
         Me.ReportyToolStripMenuItem.Text = "Reporty"
@@ -150,6 +151,12 @@ Partial Class frmStart
         Me.ObratyTechnikůToolStripMenuItem.Name = "ObratyTechnikůToolStripMenuItem"
         Me.ObratyTechnikůToolStripMenuItem.Size = New System.Drawing.Size(159, 22)
         Me.ObratyTechnikůToolStripMenuItem.Text = "Obraty techniků"
+        '
+        'TiskŠtítkůToolStripMenuItem
+        '
+        Me.TiskŠtítkůToolStripMenuItem.Name = "TiskŠtítkůToolStripMenuItem"
+        Me.TiskŠtítkůToolStripMenuItem.Size = New System.Drawing.Size(159, 22)
+        Me.TiskŠtítkůToolStripMenuItem.Text = "Tisk štítků"
         '
         'ToolStrip1
         '
@@ -375,6 +382,7 @@ Partial Class frmStart
     Friend WithEvents ReportyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ObratFirmyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ObratyTechnikůToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiskŠtítkůToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtSearchID As System.Windows.Forms.TextBox

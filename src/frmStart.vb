@@ -375,6 +375,11 @@ Public Class frmStart
         End If
     End Sub
 
+    Private Sub TiskŠtítkůToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TiskŠtítkůToolStripMenuItem.Click
+        Dim oForm As New frmLabels
+        oForm.ShowDialog(Me)
+    End Sub
+
     Private Sub txtSearchID_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSearchID.TextChanged
         ' Each search first sorts the list by the column being searched, because the index
         ' returned by Find is used directly as the grid row index. This relies on the grid rows
