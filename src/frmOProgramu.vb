@@ -44,7 +44,7 @@ Public Class frmOProgramu
                 fajl.Close()
                 If serialRow IsNot Nothing Then
                     ' tady by ted měla být hodnota
-                    keyRegisters = Registry.LocalMachine.OpenSubKey("Software\" & AplikaceRegName, True)
+                    keyRegisters = Registry.CurrentUser.OpenSubKey("Software\" & AplikaceRegName, True)
                     keyRegisters.SetValue("AplikaceCode", serialRow.Replace("""AplikaceCode""=""", "").Replace("""", ""))
                     keyRegisters.Close()
                     CheckRegistering()
