@@ -236,7 +236,8 @@ Public Class frmLabels
 
         Else
             Me.oSeznamSablon.Remove(CType(Me.cbTemplates.SelectedItem, C_PageLabels))
-            ' Under Mono the combo can be left without a selection, which saving needs.
+            ' CType passes the item by value, so the removed item is not written back into
+            ' SelectedItem. Under Mono the combo can be left without a selection, which saving needs.
             If Me.cbTemplates.SelectedIndex < 0 Then Me.cbTemplates.SelectedIndex = 0
 
         End If

@@ -241,7 +241,8 @@ Public Class frmObalky
             Exit Sub
         End If
         oSeznamEnvelopes.Remove(CType(cbEnvelopes.SelectedItem, C_Envelope))
-        ' Under Mono the combo can be left without a selection, which Save needs.
+        ' CType passes the item by value, so the removed item is not written back into
+        ' SelectedItem. Under Mono the combo can be left without a selection, which Save needs.
         If cbEnvelopes.SelectedIndex < 0 Then cbEnvelopes.SelectedIndex = 0
     End Sub
 
