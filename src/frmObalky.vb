@@ -240,7 +240,10 @@ Public Class frmObalky
             MsgBox("It is Last template !!!", MsgBoxStyle.Information)
             Exit Sub
         End If
-        oSeznamEnvelopes.Remove(cbEnvelopes.SelectedItem)
+        oSeznamEnvelopes.Remove(CType(cbEnvelopes.SelectedItem, C_Envelope))
+        ' CType passes the item by value, so the removed item is not written back into
+        ' SelectedItem. Under Mono the combo can be left without a selection, which Save needs.
+        If cbEnvelopes.SelectedIndex < 0 Then cbEnvelopes.SelectedIndex = 0
     End Sub
 
     ''' <summary>
