@@ -274,6 +274,7 @@ Public Class rptObratFirmy
       Dim oFaktura As New FakturaEng
       oSeznamVydanychFaktur = oFaktura.GetFakturaByYear(ROK)
 
+      ReDim Mesic(12)
       For Each o As Faktura In oSeznamVydanychFaktur
          ' Each invoice counts in the month of its issue date.
          Mesic(o.DatumVystaveni.Month) += o.Cena
