@@ -169,28 +169,26 @@ Public Module InvoiceData
     End Sub
 
     ''' <summary>
-    ''' OK of frmFaktury_polozka in Delete mode.
+    ''' OK of frmFaktury_polozka in Delete mode, as frmFaktury opens it.
     ''' </summary>
     Public Sub Smaz(ByVal f As Faktura)
-        Dim s As New Setting
-        For Each z As Zakazka In f.PolozkyFaktury
-            z.VyjmutoZFaktury = True
-            z.Update()
-        Next
-        s.LoadSetting()
-        If f.CisloFaktury = s.CisloFaktury Then
-            s.CisloFaktury = s.CisloFaktury - 1
-            s.SaveSetting()
-        End If
-        f.IsDeleted = True
-        f.Update()
+        Dim frm As frmFaktury_polozka = TestDb.Bare(Of frmFaktury_polozka)()
+        frm.Rezim = frmFaktury_polozka.Rezimy.Delete
+        frm.oFaktura = f
+        frm.oZakazkaList = f.PolozkyFaktury
+        TestDb.Click(frm, "cmdOK_Click")
     End Sub
+
+    ''' <summary>
+    ''' Held here for the whole run: under Mono a Graphics does not keep its Bitmap alive.
+    ''' </summary>
+    Private ReadOnly platno As New Bitmap(850, 1100)
 
     ''' <summary>
     ''' A page to draw on, as a printer would hand it to PrintPage.
     ''' </summary>
     Public Function Stranka() As PrintPageEventArgs
         Dim r As New Rectangle(0, 0, 850, 1100)
-        Return New PrintPageEventArgs(Graphics.FromImage(New Bitmap(850, 1100)), r, r, New PageSettings())
+        Return New PrintPageEventArgs(Graphics.FromImage(platno), r, r, New PageSettings())
     End Function
 End Module
