@@ -1,5 +1,3 @@
-Imports Laborator
-
 ''' <summary>
 ''' The four codebooks as their detail forms use them: flags set, Update, list reloaded.
 ''' </summary>

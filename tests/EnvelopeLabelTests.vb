@@ -1,8 +1,3 @@
-Imports System.Drawing.Printing
-Imports System.IO
-Imports System.Windows.Forms
-Imports Laborator
-
 ''' <summary>
 ''' Envelope and label printing: the templates kept in Envelopes.xml and PagesLabels.xml beside the
 ''' program, and the pages C_ReportObalky and C_ReportLabels draw.

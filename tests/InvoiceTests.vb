@@ -1,5 +1,3 @@
-Imports Laborator
-
 ''' <summary>
 ''' Invoice jobs: a new invoice takes the next number and its customer's free orders at their sum,
 ''' delete releases the orders and hands the number back, the settings the invoices print and both

@@ -1,5 +1,3 @@
-Imports Laborator
-
 ''' <summary>
 ''' The materials codebook job: frmMaterial's list from MaterialEng, frmMaterial_polozka's OK
 ''' through Material.Update and DB_material.

@@ -1,5 +1,3 @@
-Imports Laborator
-
 ''' <summary>
 ''' The order jobs of frmStart and frmZakazky_polozka, run through Zakazka, PolozkaZakazky,
 ''' ZakazkaEng and ZakazkaList the way those forms join them (their MsgBox paths left out).

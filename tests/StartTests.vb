@@ -1,5 +1,3 @@
-Imports Laborator
-
 ''' <summary>
 ''' The start job: what frmStart's Load reads from a fresh database.
 ''' </summary>

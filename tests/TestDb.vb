@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Windows.Forms
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
