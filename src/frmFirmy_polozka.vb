@@ -77,7 +77,7 @@ Public Class frmFirmy_polozka
         tmpObject.Sidlo_firmy_obec = txtMesto.Text
         ' Non-numeric input is stored as "0". CLng drops leading zeros, so "01234" is saved as
         ' "1234".
-        If txtPSC.Text <> "" AndAlso IsNumeric(txtPSC.Text) Then
+        If IsNumeric(txtPSC.Text) Then
             tmpObject.Sidlo_firmy_PSC = CStr(CLng(txtPSC.Text))
         Else
             tmpObject.Sidlo_firmy_PSC = CStr(0)

@@ -42,7 +42,7 @@ Public Class frmMaterial_polozka
         tmpObject.Nazev = txtNazev.Text
         tmpObject.MJ = txtMJ.Text
 
-        If txtCena.Text <> "" AndAlso IsNumeric(txtCena.Text) Then
+        If IsNumeric(txtCena.Text) Then
             tmpObject.Cena = CDbl(txtCena.Text)
         Else
             tmpObject.Cena = 0

@@ -49,7 +49,7 @@ Public Class frmPacienti_polozka
 
     Private Function LoadFromForm(ByRef tmpObject As Pacient)
         ' An empty or non-numeric postal code is saved as 0; "11000" is saved as 11000.
-        If Me.txtPSC.Text <> "" AndAlso IsNumeric(Me.txtPSC.Text) Then
+        If IsNumeric(Me.txtPSC.Text) Then
             tmpObject.PSC = CLng(Me.txtPSC.Text)
         Else
             tmpObject.PSC = 0

@@ -48,25 +48,25 @@ Public Class frmVyrobky_polozka
         tmpObject.ID = txtID.Text
         tmpObject.Nazev = txtNazev.Text
 
-        If txtCenaPriv.Text <> "" AndAlso IsNumeric(txtCenaPriv.Text) Then
+        If IsNumeric(txtCenaPriv.Text) Then
             tmpObject.CenaPriv = CDbl(txtCenaPriv.Text)
         Else
             tmpObject.CenaPriv = 0
         End If
 
-        If txtCenaUnie.Text <> "" AndAlso IsNumeric(txtCenaUnie.Text) Then
+        If IsNumeric(txtCenaUnie.Text) Then
             tmpObject.CenaUnie = CDbl(txtCenaUnie.Text)
         Else
             tmpObject.CenaUnie = 0
         End If
 
-        If txtCenaStanov.Text <> "" AndAlso IsNumeric(txtCenaStanov.Text) Then
+        If IsNumeric(txtCenaStanov.Text) Then
             tmpObject.CenaStanov = CDbl(txtCenaStanov.Text)
         Else
             tmpObject.CenaStanov = 0
         End If
 
-        If txtCenaMater.Text <> "" AndAlso IsNumeric(txtCenaMater.Text) Then
+        If IsNumeric(txtCenaMater.Text) Then
             tmpObject.CenaMaterial = CDbl(txtCenaMater.Text)
         Else
             tmpObject.CenaMaterial = 0

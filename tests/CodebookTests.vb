@@ -28,10 +28,13 @@ Public Class CodebookTests
     End Sub
 
     <Fact>
-    Public Sub ProductWithDecimalPriceIsInsertedInCzechCulture()
+    Public Sub ProductWithDecimalPriceIsInsertedInCzechCultureAndAnEmptyIdIsRefused()
         Assert.True(New DB_vyrobek().Insert("7", True, "Inlay", 12.5, 1.25, 3.75, 0.5))
         Dim v As Vyrobek = New VyrobekEng().GetVyrobekByID("7")
         Assert.Equal({12.5, 1.25, 3.75, 0.5}, {v.CenaStanov, v.CenaUnie, v.CenaPriv, v.CenaMaterial})
+
+        Assert.False(New DB_vyrobek().Insert("", True, "Most", 1, 1, 1, 1))
+        Assert.Equal(1, New VyrobekEng().GetAll().Count)
     End Sub
 
     <Fact>

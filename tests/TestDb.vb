@@ -2,10 +2,15 @@
 
 ''' <summary>
 ''' Recreates DB/LABORATOR.GDB beside the tests from the schema that ships with the program, so
-''' each test class starts on a fresh database.
+''' each test class starts on a fresh database. It also gives the test the culture that the
+''' program's Startup sets (cs-CZ with "NaN" as its NaN symbol), so an empty field fails as it
+''' does in the program.
 ''' </summary>
 Public Module TestDb
     Public Sub Fresh()
+        Dim culture As Globalization.CultureInfo = CType(Globalization.CultureInfo.CurrentCulture.Clone(), Globalization.CultureInfo)
+        culture.NumberFormat.NaNSymbol = "NaN"
+        Threading.Thread.CurrentThread.CurrentCulture = culture
         Dim gdb As String = Application.StartupPath & "/DB/LABORATOR.GDB"
         Dim sql As String = Path.GetFullPath(Path.Combine(Application.StartupPath, "../../../../src/DB/LABORATOR.sql"))
         File.Delete(gdb)
