@@ -126,6 +126,8 @@ Public Class Company
 
         old_mvarDICO = Me.DICO
         old_mvarNazev = Me.Nazev
+        old_mvarJmeno = Me.Jmeno
+        old_mvarPrijmeni = Me.Prijmeni
         old_mvarSidlo_firmy_cp = Me.Sidlo_firmy_cp
         old_mvarSidlo_firmy_ulice = Me.Sidlo_firmy_ulice
         old_mvarSidlo_firmy_obec = Me.Sidlo_firmy_obec
@@ -133,8 +135,10 @@ Public Class Company
         old_mvarFakt_adresa_cp = Me.Fakt_adresa_cp
         old_mvarFakt_adresa_ulice = Me.Fakt_adresa_ulice
         old_mvarFakt_adresa_obec = Me.Fakt_adresa_obec
+        old_mvarFakt_adresa_PSC = Me.Fakt_adresa_PSC
         old_mvarCislo_uctu = Me.Cislo_uctu
         old_mvarKontakt = Me.Kontakt
+        old_mvarNavrhovanyTextFaktury = Me.NavrhovanyTextFaktury
 
         mvarIsEdit = True
     End Sub
@@ -154,6 +158,8 @@ Public Class Company
 
             Me.DICO = old_mvarDICO
             Me.Nazev = old_mvarNazev
+            Me.Jmeno = old_mvarJmeno
+            Me.Prijmeni = old_mvarPrijmeni
             Me.Sidlo_firmy_cp = old_mvarSidlo_firmy_cp
             Me.Sidlo_firmy_ulice = old_mvarSidlo_firmy_ulice
             Me.Sidlo_firmy_obec = old_mvarSidlo_firmy_obec
@@ -161,8 +167,10 @@ Public Class Company
             Me.Fakt_adresa_cp = old_mvarFakt_adresa_cp
             Me.Fakt_adresa_ulice = old_mvarFakt_adresa_ulice
             Me.Fakt_adresa_obec = old_mvarFakt_adresa_obec
+            Me.Fakt_adresa_PSC = old_mvarFakt_adresa_PSC
             Me.Cislo_uctu = old_mvarCislo_uctu
             Me.Kontakt = old_mvarKontakt
+            Me.NavrhovanyTextFaktury = old_mvarNavrhovanyTextFaktury
 
             mvarIsEdit = False
         End If
@@ -344,9 +352,8 @@ Public Class Company
 
 
     ''' <summary>
-    ''' Steps run in the order edit, insert, delete, so one call can do more than one of them. The
-    ''' result is never assigned, so callers get False whatever happens. Failures show only as a
-    ''' message box, with the matching flag left set.
+    ''' Steps run in the order edit, insert, delete, so one call can do more than one of them. A
+    ''' failure shows a message box and leaves the matching flag set, and the result is False.
     ''' </summary>
     Public Function Update() As Boolean
         Dim db_companies As New DB_companies
@@ -403,6 +410,7 @@ Public Class Company
                 Throw
             End Try
         End If
+        Return Not (Me.IsEdit Or Me.IsNew Or Me.IsDeleted)
     End Function
 
     Public Function Load() As Boolean

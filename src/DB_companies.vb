@@ -80,11 +80,12 @@ Public Class DB_companies
             Dim rows As DataRow() = oDataSet.Tables(0).Select(Nothing, Nothing, DataViewRowState.CurrentRows)
             Dim row As DataRow
             For Each row In rows
-                NewCode = row(0) + 1
+                ' MAX is NULL on an empty table, and numbering starts at 1.
+                If row(0) Is DBNull.Value Then NewCode = 1 Else NewCode = row(0) + 1
             Next
         Catch ex As Exception
-            ' Any failure while reading the maximum makes numbering start again at 1.
-            NewCode = 1
+            ' A failure while reading the maximum fails the insert with a negative value.
+            Return "-1"
         End Try
         Try
             oFbCommand.Connection = oFbConnection

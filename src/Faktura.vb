@@ -246,8 +246,7 @@ Public Class Faktura
     End Property
     ''' <summary>
     ''' Steps run in the order edit, insert, delete. A failed step shows a message and keeps its
-    ''' flag, so a later Update retries it. The function result is never assigned, so it is always
-    ''' False.
+    ''' flag, so a later Update retries it, and the result is False while any flag is left.
     ''' </summary>
     Public Function Update() As Boolean
         Dim _db As New DB_faktura
@@ -292,5 +291,6 @@ Public Class Faktura
                 Throw
             End Try
         End If
+        Return Not (Me.IsEdit Or Me.IsNew Or Me.IsDeleted)
     End Function
 End Class

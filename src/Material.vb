@@ -96,8 +96,9 @@ Public Class Material
     Public Overloads Function Update() As Boolean
         Dim oDB As New DB_material
 
-        ' Steps run in the order edit, insert, delete, so one call can apply several. A False
-        ' result shows a message and leaves the flag set, so a later Update tries again.
+        ' Steps run in the order edit, insert, delete, so one call can apply several. A failed
+        ' step shows a message and leaves the flag set, so a later Update tries again, and the
+        ' result is False while any flag is left.
         ' Exceptions are rethrown with the flag still set.
         If Me.IsEdit Then
             Try
@@ -140,5 +141,6 @@ Public Class Material
                 Throw
             End Try
         End If
+        Return Not (Me.IsEdit Or Me.IsNew Or Me.IsDeleted)
     End Function
 End Class

@@ -126,8 +126,9 @@ Public Class Pacient
         Dim oDB As New DB_pacient
 
         ' Steps run in the order edit, insert, delete, so one call can apply several when more
-        ' than one flag is set. A False result shows a message and keeps the flag for a later
-        ' Update. Exceptions are rethrown with the flag still set.
+        ' than one flag is set. A failed step shows a message and keeps the flag for a later
+        ' Update, and the result is False while any flag is left. Exceptions are rethrown with
+        ' the flag still set.
         If Me.IsEdit Then
             Try
                 ' The update row is chosen by RC, so changing RC before saving points the update
@@ -171,5 +172,6 @@ Public Class Pacient
                 Throw
             End Try
         End If
+        Return Not (Me.IsEdit Or Me.IsNew Or Me.IsDeleted)
     End Function
 End Class

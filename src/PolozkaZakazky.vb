@@ -101,8 +101,8 @@ Public Class PolozkaZakazky
     End Sub
     Public Sub Cancel()
 
-        ' Cancel clears both the pending delete and the pending insert. It restores values only
-        ' when Edit was called before.
+        ' Cancel clears the pending delete, edit and insert. It restores values only when Edit was
+        ' called before.
         mvarIsDeleted = False
 
         'vrátím vlastnosti do stavu na začátku editace
@@ -113,6 +113,7 @@ Public Class PolozkaZakazky
             MJ = old_mvarMJ
             PocetMJ = old_mvarPocetMJ
             mvarVyrobekID = old_mvarVyrobekID
+            mvarIsEdit = False
 
         End If
 
@@ -201,7 +202,7 @@ Public Class PolozkaZakazky
     ''' <summary>
     ''' Runs edit, insert and delete in that order, so an item that is both new and deleted is
     ''' inserted and then removed in one call. A failed step shows a message and leaves its flag
-    ''' set. The result is never assigned and is always False.
+    ''' set, and the result is False while any flag is left.
     ''' </summary>
     Public Function Update() As Boolean
 
@@ -249,7 +250,7 @@ Public Class PolozkaZakazky
             End Try
         End If
 
-
+        Return Not (Me.IsEdit Or Me.IsNew Or Me.IsDeleted)
     End Function
 
     Public Function Load() As Boolean

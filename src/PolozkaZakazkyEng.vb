@@ -51,8 +51,8 @@ Public Class PolozkaZakazkyEng
                     ' these lines therefore decides which fields keep their defaults.
                     Try
                         ' MJ is not read in this method, only in GetPolozkyZakazkyByIDZakazky.
-                        .CenaMJ = Trim(IIf(IsDBNull(dr("CENA_MJ")), "", dr("CENA_MJ")))
-                        .PocetMJ = Trim(IIf(IsDBNull(dr("POCET_MJ")), "", dr("POCET_MJ")))
+                        .CenaMJ = Trim(IIf(IsDBNull(dr("CENA_MJ")), 0, dr("CENA_MJ")))
+                        .PocetMJ = Trim(IIf(IsDBNull(dr("POCET_MJ")), 0, dr("POCET_MJ")))
                         .Description = Trim(IIf(IsDBNull(dr("DESCRIPTION")), "", dr("DESCRIPTION")))
                         .Nazev_vyrobku = Trim(IIf(IsDBNull(dr("Nazev_vyrobku")), "", dr("Nazev_vyrobku")))
                         .ZakazkaID = Trim(IIf(IsDBNull(dr("ZAKAZKA_ID")), "", dr("ZAKAZKA_ID")))
@@ -120,8 +120,8 @@ Public Class PolozkaZakazkyEng
 
                     Try
                         .MJ = Trim(IIf(IsDBNull(dr("MJ")), "", dr("MJ")))
-                        .CenaMJ = Trim(IIf(IsDBNull(dr("CENA_MJ")), "", dr("CENA_MJ")))
-                        .PocetMJ = Trim(IIf(IsDBNull(dr("POCET_MJ")), "", dr("POCET_MJ")))
+                        .CenaMJ = Trim(IIf(IsDBNull(dr("CENA_MJ")), 0, dr("CENA_MJ")))
+                        .PocetMJ = Trim(IIf(IsDBNull(dr("POCET_MJ")), 0, dr("POCET_MJ")))
                         .Description = Trim(IIf(IsDBNull(dr("DESCRIPTION")), "", dr("DESCRIPTION")))
                         .Nazev_vyrobku = Trim(IIf(IsDBNull(dr("Nazev_vyrobku")), "", dr("Nazev_vyrobku")))
                         .ZakazkaID = Trim(IIf(IsDBNull(dr("ZAKAZKA_ID")), "", dr("ZAKAZKA_ID")))

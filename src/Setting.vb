@@ -183,21 +183,21 @@ Public Class Setting
             Try
                 ' Fields are assigned in this order. An exception on one field is swallowed and
                 ' skips the remaining fields of that row, which keep their previous values.
-                Me.ICO = IIf(IsDBNull(r("ICO")), "", Trim(CStr(r("ICO"))))
-                Me.DIC = IIf(IsDBNull(r("DIC")), "", Trim(CStr(r("DIC"))))
-                Me.NazevFirmy = IIf(IsDBNull(r("NAZEV_FIRMY")), "", Trim(CStr(r("NAZEV_FIRMY"))))
-                Me.Ulice = IIf(IsDBNull(r("ULICE")), "", Trim(CStr(r("ULICE"))))
-                Me.CP = IIf(IsDBNull(r("CP")), "", Trim(CStr(r("CP"))))
-                Me.Mesto = IIf(IsDBNull(r("MESTO")), "", Trim(CStr(r("MESTO"))))
-                Me.PSC = IIf(IsDBNull(r("PSC")), "", Trim(CStr(r("PSC"))))
-                Me.CisloUctu = IIf(IsDBNull(r("CISLO_UCTU")), "", Trim(CStr(r("CISLO_UCTU"))))
-                Me.KodBanky = IIf(IsDBNull(r("KOD_BANKY")), "", Trim(CStr(r("KOD_BANKY"))))
-                Me.NazevBanky = IIf(IsDBNull(r("NAZEV_BANKY")), "", Trim(CStr(r("NAZEV_BANKY"))))
-                Me.CisloFaktury = IIf(IsDBNull(r("CISLO_FAKTURY")), "", Trim(CStr(r("CISLO_FAKTURY"))))
-                Me.CisloStitku = IIf(IsDBNull(r("CISLO_STITKU")), "", Trim(CStr(r("CISLO_STITKU"))))
-                Me.UcetniRok = IIf(IsDBNull(r("UCETNI_ROK")), "", Trim(CStr(r("UCETNI_ROK"))))
-                Me.UvodniTextFaktury = IIf(IsDBNull(r("UVODNI_TEXT_FAKTURY")), "", Trim(CStr(r("UVODNI_TEXT_FAKTURY"))))
-                Me.SpisovaZnacka = IIf(IsDBNull(r("SPISOVA_ZNACKA")), "", Trim(CStr(r("SPISOVA_ZNACKA"))))
+                Me.ICO = If(IsDBNull(r("ICO")), "", Trim(CStr(r("ICO"))))
+                Me.DIC = If(IsDBNull(r("DIC")), "", Trim(CStr(r("DIC"))))
+                Me.NazevFirmy = If(IsDBNull(r("NAZEV_FIRMY")), "", Trim(CStr(r("NAZEV_FIRMY"))))
+                Me.Ulice = If(IsDBNull(r("ULICE")), "", Trim(CStr(r("ULICE"))))
+                Me.CP = If(IsDBNull(r("CP")), "", Trim(CStr(r("CP"))))
+                Me.Mesto = If(IsDBNull(r("MESTO")), "", Trim(CStr(r("MESTO"))))
+                Me.PSC = If(IsDBNull(r("PSC")), "", Trim(CStr(r("PSC"))))
+                Me.CisloUctu = If(IsDBNull(r("CISLO_UCTU")), "", Trim(CStr(r("CISLO_UCTU"))))
+                Me.KodBanky = If(IsDBNull(r("KOD_BANKY")), "", Trim(CStr(r("KOD_BANKY"))))
+                Me.NazevBanky = If(IsDBNull(r("NAZEV_BANKY")), "", Trim(CStr(r("NAZEV_BANKY"))))
+                Me.CisloFaktury = If(IsDBNull(r("CISLO_FAKTURY")), 0, Trim(CStr(r("CISLO_FAKTURY"))))
+                Me.CisloStitku = If(IsDBNull(r("CISLO_STITKU")), 0, Trim(CStr(r("CISLO_STITKU"))))
+                Me.UcetniRok = If(IsDBNull(r("UCETNI_ROK")), 0, Trim(CStr(r("UCETNI_ROK"))))
+                Me.UvodniTextFaktury = If(IsDBNull(r("UVODNI_TEXT_FAKTURY")), "", Trim(CStr(r("UVODNI_TEXT_FAKTURY"))))
+                Me.SpisovaZnacka = If(IsDBNull(r("SPISOVA_ZNACKA")), "", Trim(CStr(r("SPISOVA_ZNACKA"))))
 
             Catch ex As Exception
 

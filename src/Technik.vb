@@ -94,7 +94,7 @@ Public Class Technik
     ''' <summary>
     ''' Runs edit, insert and delete in that order. A failed step shows a message and keeps its flag
     ''' so a later call can retry it, and Exit Try still lets the next step run. Exceptions from the
-    ''' database layer pass through with the flags unchanged. The result is always False.
+    ''' database layer pass through with the flags unchanged. The result is False when a step failed.
     ''' </summary>
     Public Function Update() As Boolean
 
@@ -146,7 +146,7 @@ Public Class Technik
                 Throw
             End Try
         End If
-        Update = Nothing
+        Update = Not (Me.IsEdit Or Me.IsNew Or Me.IsDeleted)
     End Function
 
 End Class

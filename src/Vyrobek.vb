@@ -190,8 +190,7 @@ Public Class Vyrobek
                 Throw
             End Try
         End If
-        ' The result is always False, so callers can only see success from the cleared flags.
-        Update = Nothing
+        Update = Not (Me.IsEdit Or Me.IsNew Or Me.IsDeleted)
     End Function
 
 End Class

@@ -5,7 +5,7 @@
 Public Class Zakazka
     Private mvarID As String
     Private mvarZakaznikID As String
-    Private mvarPacientRC As Double
+    Private mvarPacientRC As String
     Private mvarPacientJmeno As String
     Private mvarTechnikID As String
     Private mvarTechnikJmeno As String
@@ -151,8 +151,7 @@ Public Class Zakazka
             Return mvarPacient
         End Get
         Set(ByVal Value As Pacient)
-            ' RC is held as a Double, so CDbl throws for a non-numeric RC.
-            mvarPacientRC = CDbl(Value.RC)
+            mvarPacientRC = Value.RC
             mvarPacient = Value
         End Set
     End Property
@@ -192,12 +191,10 @@ Public Class Zakazka
     End Property
     Public Property PacientRC() As String
         Get
-            ' The round trip through Double drops leading zeros and formatting: "0123" is returned
-            ' as "123".
             Return CStr(mvarPacientRC)
         End Get
         Set(ByVal Value As String)
-            mvarPacientRC = CDbl(Value)
+            mvarPacientRC = Value
         End Set
     End Property
     Public Property PacientJmeno() As String
@@ -289,8 +286,8 @@ Public Class Zakazka
     ''' <summary>
     ''' The pending changes are applied in a fixed order: edit, insert, delete, removal from
     ''' invoice, addition to invoice. Each flag is cleared only after its step succeeds. A failed
-    ''' step shows a message and leaves its flag set, so a later call retries it. The function
-    ''' result is never assigned, so it is always False.
+    ''' step shows a message and leaves its flag set, so a later call retries it, and the result
+    ''' is False while any flag is left.
     ''' </summary>
     Public Function Update() As Boolean
         Dim Inserter As New DB_zakazka
@@ -376,5 +373,6 @@ Public Class Zakazka
                 Throw
             End Try
         End If
+        Return Not (IsEdit Or IsNew Or IsDeleted Or VyjmutoZFaktury Or PridanoDoFaktury)
     End Function
 End Class

@@ -140,7 +140,7 @@ Public Class frmZakazky_polozka
         Dim PacientVyber As New frmVyberPacose
         ' A default patient is passed only when one is already set, so the picker opens empty for
         ' a new order.
-        If oZakazka.PacientRC <> 0 Then
+        If oZakazka.PacientRC <> "" Then
             PacientVyber.DefaultMember = oZakazka.Pacient
         End If
         If PacientVyber.ShowDialog = System.Windows.Forms.DialogResult.OK Then
@@ -219,7 +219,7 @@ Public Class frmZakazky_polozka
 
     Private Sub cmdZadejPolozkuZakazky_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZadejPolozkuZakazky.Click
         LoadFromForm(oZakazka)
-        If oZakazka.PacientRC = 0 Then
+        If oZakazka.PacientRC = "" Then
             MsgBox("Není zadán pacient !!!")
             Exit Sub
         End If

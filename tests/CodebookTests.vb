@@ -57,6 +57,14 @@ Public Class CodebookTests
         Dim reloaded As CompanyList = New CompanyEng().GetZakazniciAll(True)
         Assert.Equal(1, reloaded.Count)
         Assert.Equal("Plzeň", reloaded.Item(0).Sidlo_firmy_obec)
+
+        ' Cancel after Edit puts every changed field back, the contact person and invoice text too.
+        Dim c0 As Company = reloaded.Item(0)
+        c0.Edit()
+        c0.Nazev = "Jiná" : c0.Jmeno = "Eva" : c0.Prijmeni = "Malá" : c0.NavrhovanyTextFaktury = "Text"
+        c0.Cancel()
+        Assert.Equal({"Zubní klinika Šťastná", "", "", ""}, {c0.Nazev, c0.Jmeno, c0.Prijmeni, c0.NavrhovanyTextFaktury})
+        Assert.False(c0.IsEdit)
     End Sub
 
     <Fact>
@@ -65,13 +73,13 @@ Public Class CodebookTests
         For Each rc As String In {"8001011234", "9002022345"}
             Dim p As New Pacient With {.RC = rc, .Prijmeni = "Novák", .Jmeno = "Jiří", .IsNew = True}
             p.Parent = list
-            p.Update()
+            Assert.True(p.Update())
         Next
         list(1).Prijmeni = "Černá"
         list(1).IsEdit = True
-        list(1).Update()
+        Assert.True(list(1).Update())
         list(0).IsDeleted = True
-        list(0).Update()
+        Assert.True(list(0).Update())
 
         Dim reloaded As PacientList = New PacientEng().GetPacientsAll()
         Assert.Equal(1, reloaded.Count)

@@ -33,10 +33,10 @@ Public Class MaterialTests
         first.Cena = 99.75
         first.MJ = "g"
         first.IsEdit = True
-        first.Update()
+        Assert.True(first.Update())
 
         second.IsDeleted = True
-        second.Update()
+        Assert.True(second.Update())
         Assert.Equal(1, list.Count)
 
         list = New MaterialEng().GetAll()

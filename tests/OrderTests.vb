@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class OrderTests
     Private ReadOnly kral As New Pacient With {.RC = "8001011234", .Jmeno = "Adam", .Prijmeni = "Kral"}
-    Private ReadOnly mala As New Pacient With {.RC = "9002022345", .Jmeno = "Eva", .Prijmeni = "Mala"}
+    Private ReadOnly mala As New Pacient With {.RC = "0552022345", .Jmeno = "Eva", .Prijmeni = "Mala"}
 
     Public Sub New()
         TestDb.Fresh()
@@ -120,9 +120,10 @@ Public Class OrderTests
 
     <Fact>
     Public Sub RepairFillsTheMissingPatientNameFromThePatientRecord()
-        Dim p As New Pacient With {.IsNew = True, .Parent = New PacientList, .RC = kral.RC, .Jmeno = "Adam", .Prijmeni = "Kral"}
+        ' A birth number with a leading zero (born 2000-2009) still finds its patient.
+        Dim p As New Pacient With {.IsNew = True, .Parent = New PacientList, .RC = mala.RC, .Jmeno = "Eva", .Prijmeni = "Mala"}
         p.Update()
-        Dim o As Zakazka = NewOrder("0001", "Alfa Dent", kral, "T1", "Novak")
+        Dim o As Zakazka = NewOrder("0001", "Alfa Dent", mala, "T1", "Novak")
         o.PacientJmeno = Nothing
         o.Update()
         Assert.Null(New ZakazkaEng().GetAll().Item(0).PacientJmeno)
@@ -130,6 +131,19 @@ Public Class OrderTests
         ' Systém -> Oprava nekonzistencí.
         TestDb.Click(TestDb.Bare(Of frmStart)(), "OpravaNekonzistencíToolStripMenuItem_Click")
 
-        Assert.Equal("Kral Adam", New ZakazkaEng().GetAll().Item(0).PacientJmeno)
+        Assert.Equal("Mala Eva", New ZakazkaEng().GetAll().Item(0).PacientJmeno)
+        Assert.Equal("0552022345", New ZakazkaEng().GetAll().Item(0).PacientRC)
+    End Sub
+
+    <Fact>
+    Public Sub ItemWithoutPriceIsReadWithItsOtherFields()
+        Dim o As Zakazka = NewOrder("0001", "Alfa Dent", kral, "T1", "Novak")
+        AddItem(o, New PolozkaZakazkyList, "101", 1200, 2)
+        TestDb.Sql("update POLOZKY_ZAKAZKY set CENA_MJ = null;")
+
+        For Each items As PolozkaZakazkyList In {New PolozkaZakazkyEng().GetPolozkyZakazkyAll(), New PolozkaZakazkyEng().GetPolozkyZakazkyByIDZakazky(o.ID)}
+            Assert.Equal({"101", "Vyrobek 101", o.ID}, {items.Item(0).VyrobekID, items.Item(0).Nazev_vyrobku, items.Item(0).ZakazkaID})
+            Assert.Equal({0.0, 2.0}, {items.Item(0).CenaMJ, items.Item(0).PocetMJ})
+        Next
     End Sub
 End Class

@@ -28,6 +28,11 @@ Public Module TestDb
         Return o
     End Function
 
+    ''' <summary>Runs one SQL statement on the test database, for rows the program cannot write.</summary>
+    Public Sub Sql(ByVal statement As String)
+        Isql("-user SYSDBA """ & Application.StartupPath & "/DB/LABORATOR.GDB""", statement & " commit;")
+    End Sub
+
     Public Sub Click(ByVal form As Object, ByVal handler As String)
         form.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
             .Invoke(form, {Nothing, EventArgs.Empty})
