@@ -7,6 +7,9 @@ Public Class rptFaktura
     Private mKursor As Kursor
     Private AktualIDInReport As Integer = 0
     Private ItIsLastPage As Object = True
+    Private PocetPolozekNaStranku As Integer = 23
+    ' The total adds up the items of every page, so it carries from one PrintPage call to the next.
+    Private Sucet As Double = 0
 
 
     Private Structure Kursor
@@ -202,7 +205,6 @@ Public Class rptFaktura
         Dim Radek As Integer
         Dim FormatovanaCastka As String
         Dim Sirka As Integer
-        Dim Sucet As Double = 0
         Dim oZakazka As Zakazka
 
         ' Rows start at 1, so the first item sits at 106 mm, just below the header rule at 105 mm.
@@ -215,10 +217,11 @@ Public Class rptFaktura
         e.Graphics.DrawString("Cena", FontArial10, Brushes.Black, mmTOinch(LeftPageMargin + 160), mmTOinch(TopPageMargin + 100))
         e.Graphics.DrawLine(LinePen, mmTOinch(LeftPageMargin), mmTOinch(TopPageMargin + 105), mmTOinch(LeftPageMargin + 182), mmTOinch(TopPageMargin + 105))
 
-        ' The list is never split onto a further page. With n items the signature line falls at
-        ' 120 + (n + 1) * 6 mm, e.g. 24 items put it at 270 mm, just above the footer at 272 mm.
+        ' Page n lists items (n-1)*23+1 to n*23. With n items on the last page the signature line
+        ' falls at 120 + (n + 1) * 6 mm, e.g. 23 items put it at 264 mm, above the footer at 272 mm.
         ' An empty list prints only the header, rules and a zero total.
-        For Each oZakazka In Me.Faktura.PolozkyFaktury
+        For i = (PageCount - 1) * PocetPolozekNaStranku To Math.Min(PageCount * PocetPolozekNaStranku, Me.Faktura.PolozkyFaktury.Count) - 1
+            oZakazka = Me.Faktura.PolozkyFaktury.Item(i)
 
             e.Graphics.DrawString(oZakazka.ID, FontArial10, Brushes.Black, mmTOinch(LeftPageMargin + 10), mmTOinch(TopPageMargin + 100 + (Radek * 6)))
             e.Graphics.DrawString(oZakazka.PacientRC, FontArial10, Brushes.Black, mmTOinch(LeftPageMargin + 40), mmTOinch(TopPageMargin + 100 + (Radek * 6)))
@@ -243,6 +246,9 @@ Public Class rptFaktura
 
         ' Radek is one past the last item here, so the closing rule sits one row below it.
         e.Graphics.DrawLine(LinePen, mmTOinch(LeftPageMargin), mmTOinch(TopPageMargin + 100 + (Radek * 6)), mmTOinch(LeftPageMargin + 182), mmTOinch(TopPageMargin + 100 + (Radek * 6)))
+        ' Items left over go to a further page; only the last page prints the total and signatures.
+        e.HasMorePages = PageCount * PocetPolozekNaStranku < Me.Faktura.PolozkyFaktury.Count
+        If e.HasMorePages Then Exit Sub
 
 
         e.Graphics.DrawString("Celkem k úhradě :", FontArial16U, Brushes.Black, mmTOinch(LeftPageMargin + 70), mmTOinch(TopPageMargin + 105 + (Radek * 6)))
@@ -276,8 +282,8 @@ Public Class rptFaktura
 
     ''' <summary>
     ''' Faktura and its Zakaznik must be set before this runs. The section routines dereference them
-    ''' without checks. HasMorePages is never set, so it stays False and the document ends after
-    ''' this one page.
+    ''' without checks. Every page repeats the header; TiskPolozekFaktury asks for a further page
+    ''' while items are left.
     ''' </summary>
     Public Sub PrintPage(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
 

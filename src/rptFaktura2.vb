@@ -16,7 +16,7 @@ Public Class rptFaktura2
     Private MezisoucetCena As Double = 0
     Private AktualIDInReport As Integer = 0
     Private ItIsLastPage = True
-    Private PocetPolozekNaStranku = 40
+    Private PocetPolozekNaStranku = 37
     Private FontArial16Bold As New Font("Arial", 16, FontStyle.Bold)
     Private FontArial16 As New Font("Arial", 16, FontStyle.Regular)
     Private FontArial16U As New Font("Arial", 16, FontStyle.Underline)
@@ -179,8 +179,8 @@ Public Class rptFaktura2
     End Sub
 
     ''' <summary>
-    ''' Prints one item page. Page n (n &gt;= 2) lists items (n-2)*40+1 to (n-1)*40, so page 2 has
-    ''' 1–40 and page 3 has 41–80.
+    ''' Prints one item page. Page n (n &gt;= 2) lists items (n-2)*37+1 to (n-1)*37, so page 2 has
+    ''' 1–37 and page 3 has 38–74.
     ''' </summary>
     Public Sub TiskPolozekFaktury(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
         Dim Last As Boolean
@@ -188,7 +188,7 @@ Public Class rptFaktura2
         Dim CenaStranka As Double = 0
         Radek = 1
         ' This is the last page once the items up to this page cover the whole list. For example,
-        ' 40 items end on page 2 and 41 items need page 3. An empty list also ends on page 2,
+        ' 37 items end on page 2 and 38 items need page 3. An empty list also ends on page 2,
         ' where the loop runs zero times.
         If ((PageCount - 1) * PocetPolozekNaStranku) >= Faktura.PolozkyFaktury.Count Then
             Last = True
@@ -205,14 +205,15 @@ Public Class rptFaktura2
         e.Graphics.DrawLine(LinePen, mmTOinch(LeftPageMargin), mmTOinch(TopPageMargin + 25), mmTOinch(LeftPageMargin + 182), mmTOinch(TopPageMargin + 25))
 
         ' i is 1-based, so items are read at i - 1. The upper bound is cut to Count only on the
-        ' last page. Earlier pages always print a full 40 items.
+        ' last page. Earlier pages always print a full 37 items.
         For i = ((PageCount - 2) * PocetPolozekNaStranku) + 1 To IIf(Last = True, Faktura.PolozkyFaktury.Count, ((PageCount - 2) * PocetPolozekNaStranku) + PocetPolozekNaStranku)
 
             Dim PolozkaFaktury As Zakazka = Faktura.PolozkyFaktury.Item(i - 1)
 
-            ' Rows are 6 mm apart, starting at TopPageMargin + 26 mm. With 40 rows, the lines
-            ' below begin at +266 mm and the per-page total starts at +291 mm. Raising
-            ' PocetPolozekNaStranku pushes these past the page.
+            ' Rows are 6 mm apart, starting at TopPageMargin + 26 mm. With 37 rows, the lines
+            ' below begin at +248 mm, the per-page total starts at +273 mm and the last page's
+            ' closing rule lies at +283 mm, inside an A4 sheet. Raising PocetPolozekNaStranku
+            ' pushes these past the page.
             e.Graphics.DrawString(PolozkaFaktury.ID, FontArial10, Brushes.Black, mmTOinch(LeftPageMargin + 10), mmTOinch(TopPageMargin + 20 + (Radek * 6)))
             e.Graphics.DrawString(PolozkaFaktury.PacientRC, FontArial10, Brushes.Black, mmTOinch(LeftPageMargin + 40), mmTOinch(TopPageMargin + 20 + (Radek * 6)))
             e.Graphics.DrawString(PolozkaFaktury.PacientJmeno, FontArial10, Brushes.Black, mmTOinch(LeftPageMargin + 70), mmTOinch(TopPageMargin + 20 + (Radek * 6)))

@@ -90,6 +90,32 @@ Public Class InvoiceTests
         Assert.Equal(2, stranek)
     End Sub
 
+    <Fact>
+    Public Sub BothLayoutsPageALongInvoiceWithinTheSheet()
+        Dim alfa As Company = NovaFirma("Alfa")
+        For k As Integer = 1 To 45
+            NovaZakazka(alfa, "1", #3/10/2026#, 100 * k)
+        Next
+        Dim f As Faktura = NovaFaktura(alfa, #12/15/2026#, New FakturaEng().GetAll())
+        PripojVolne(f)
+        Dim ulozena As Faktura = New FakturaEng().GetFakturaByID(f.ID)
+
+        ' Layout 1 lists 23 items a page; layout 2 a summary page, then 37 items a page. No page
+        ' draws into the last 5 mm of an A4 sheet (1169 hundredths of an inch) or below it.
+        For Each r As Object In {New rptFaktura, New rptFaktura2}
+            r.Faktura = ulozena
+            Dim e As PrintPageEventArgs
+            Dim stranek As Integer = 0
+            Do
+                e = ArchA4()
+                r.PrintPage(e)
+                stranek += 1
+                Assert.True(NejnizsiRadek() < 1150, r.GetType().Name & " page " & stranek)
+            Loop While e.HasMorePages And stranek < 5
+            Assert.Equal(If(TypeOf r Is rptFaktura, 2, 3), stranek)
+        Next
+    End Sub
+
     Private Shared Function CisloFaktury() As Integer
         Dim s As New Setting
         s.LoadSetting()
@@ -188,5 +214,29 @@ Public Module InvoiceData
     Public Function Stranka() As PrintPageEventArgs
         Dim r As New Rectangle(0, 0, 850, 1100)
         Return New PrintPageEventArgs(Graphics.FromImage(platno), r, r, New PageSettings())
+    End Function
+
+    ''' <summary>
+    ''' A blank A4 page on a canvas that reaches below the sheet, so what falls off it shows.
+    ''' </summary>
+    Private ReadOnly arch As New Bitmap(850, 1300)
+
+    Public Function ArchA4() As PrintPageEventArgs
+        Dim g As Graphics = Graphics.FromImage(arch)
+        g.Clear(Color.White)
+        Dim r As New Rectangle(0, 0, 827, 1169)
+        Return New PrintPageEventArgs(g, r, r, New PageSettings())
+    End Function
+
+    ''' <summary>
+    ''' The lowest row of ArchA4's canvas with anything drawn on it.
+    ''' </summary>
+    Public Function NejnizsiRadek() As Integer
+        For y As Integer = arch.Height - 1 To 0 Step -1
+            For x As Integer = 0 To arch.Width - 1
+                If arch.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then Return y
+            Next
+        Next
+        Return -1
     End Function
 End Module
