@@ -252,7 +252,7 @@ Public Class rptObratFirmy
       For i = 1 To 12
          myBrush.Color = Barvy(i)
          Dim s As String = Mesic(i).ToString("#,##0.00")
-         Dim w As Integer = e.Graphics.MeasureString(s, FontArial10).Width
+         Dim w As Integer = e.Graphics.MeasureString(s, FontArial12Bold).Width
          ' Shifting left by the measured width puts the end of the amount near a point 50
          ' hundredths of an inch past the axis end at 182 mm.
          e.Graphics.DrawString(s, FontArial12Bold, Brushes.Black, mmTOinch(Me.LeftPageMargin + 182) - w + 50, mmTOinch(Me.TopPageMargin + (13 - i) * VyskaRadku))
@@ -262,6 +262,8 @@ Public Class rptObratFirmy
          e.Graphics.DrawRectangle(MyRedPen, mmTOinch(Me.LeftPageMargin + 31), mmTOinch(Me.TopPageMargin - 7 + (13 - i) * VyskaRadku), mmTOinch(CInt(Mesic(i) / mm_odpovida)), mmTOinch(16))
 
       Next
+      MyRedPen.Dispose()
+      myBrush.Dispose()
 
 
    End Sub

@@ -249,8 +249,9 @@ Public Class rptObratTechnici
          i = 1
          For Each pList As TechnikObrat In Technik
             ' The colour follows the technician's position, so a technician keeps the same colour
-            ' in every month. Barvy has slots 1 to 12 only.
-            myBrush.Color = Barvy(i)
+            ' in every month. Barvy has slots 1 to 12 only, so from the 13th technician the colours
+            ' repeat.
+            myBrush.Color = Barvy((i - 1) Mod 12 + 1)
             Dim s As String = pList.Mesic(j).ToString("#,##0.00")
             Dim w As Integer = e.Graphics.MeasureString(s, FontArial12Bold).Width
             ' Strip i of month j starts 7 mm above the month label, plus (i - 1) strip heights.
@@ -268,6 +269,8 @@ Public Class rptObratTechnici
             i += 1
          Next
       Next
+      MyRedPen.Dispose()
+      myBrush.Dispose()
 
    End Sub
 
