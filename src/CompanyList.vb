@@ -57,7 +57,7 @@ Public Class CompanyList
             Dim i As Integer = 0
 
             For Each orecord As Company In List
-                If (orecord.ICO = index) Then
+                If (IsNumeric(orecord.ICO) AndAlso orecord.ICO = index) Then
                     oCompItem = CType(orecord, Company)
                     Exit For
                 End If

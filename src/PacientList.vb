@@ -75,9 +75,10 @@ Public Class PacientList
     End Function
 
     ''' <summary>
-    ''' Keys "0" to "4" pick the field. Any other key leaves both the order and SortedBy unchanged,
-    ''' and an empty or one-element list is left as is. Each swap writes through List, so bound
-    ''' grids receive ItemChanged events while the sort runs.
+    ''' Keys "0", "1", "3" and "4" pick RC, Prijmeni, Ulice and Mesto. Pacient has no Kontakt, so
+    ''' "2", like any other key, leaves both the order and SortedBy unchanged, and an empty or
+    ''' one-element list is left as is. Each swap writes through List, so bound grids receive
+    ''' ItemChanged events while the sort runs.
     ''' </summary>
     Public Sub Sort(ByVal FieldName As String)
         Select Case FieldName
@@ -88,8 +89,6 @@ Public Class PacientList
                 QuickSort("Prijmeni", 0, List.Count - 1)
                 mvarSortetBy = 1
             Case "2"
-                QuickSort("Kontakt", 0, List.Count - 1)
-                mvarSortetBy = 2
             Case "3"
                 QuickSort("Ulice", 0, List.Count - 1)
                 mvarSortetBy = 3
@@ -279,7 +278,7 @@ Public Class PacientList
     End Property
 
     Public Function AddNew() As Object Implements System.ComponentModel.IBindingList.AddNew
-        Dim oNew As New Laborator.Company
+        Dim oNew As New Laborator.Pacient
         List.Add(oNew)
         Return oNew
     End Function

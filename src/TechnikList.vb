@@ -65,27 +65,22 @@ Public Class TechnikList
     End Function
 
     ''' <summary>
-    ''' FieldName is a digit passed as a string, "0" to "4". Any other value leaves both the order
-    ''' and SortedBy unchanged.
+    ''' FieldName is a digit passed as a string: "0" sorts by ID and "1" by Prijmeni. Technik has no
+    ''' Kontakt, Ulice or Obec, so "2" to "4", like any other value, leave both the order and SortedBy
+    ''' unchanged.
     ''' </summary>
     Public Sub Sort(ByVal FieldName As String)
 
         Select Case FieldName
             Case "0"
-                QuickSort("Nazev", 0, List.Count - 1)
+                QuickSort("ID", 0, List.Count - 1)
                 mvarSortetBy = 0
             Case "1"
-                QuickSort("ICO", 0, List.Count - 1)
+                QuickSort("PRIJMENI", 0, List.Count - 1)
                 mvarSortetBy = 1
             Case "2"
-                QuickSort("Kontakt", 0, List.Count - 1)
-                mvarSortetBy = 2
             Case "3"
-                QuickSort("Ulice", 0, List.Count - 1)
-                mvarSortetBy = 3
             Case "4"
-                QuickSort("Obec", 0, List.Count - 1)
-                mvarSortetBy = 4
         End Select
     End Sub
 
@@ -176,7 +171,7 @@ Public Class TechnikList
                 Select Case FieldName
                     Case "ID"
                         If (Item(nRight).ID.CompareTo(nPivot) <= 0) Then Exit While
-                    Case "Prijmeni"
+                    Case "PRIJMENI"
                         If (Item(nRight).Prijmeni.CompareTo(nPivot) <= 0) Then Exit While
                 End Select
                 nRight = nRight - 1
@@ -235,7 +230,7 @@ Public Class TechnikList
     End Property
 
     Function AddNew() As Object Implements IBindingList.AddNew
-        Dim Item As New Company
+        Dim Item As New Technik
         List.Add(Item)
         Return Item
     End Function

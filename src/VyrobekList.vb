@@ -62,8 +62,8 @@ Public Class VyrobekList
     End Function
 
     ''' <summary>
-    ''' FieldName is a digit passed as a string. "0" sorts by Nazev, and any value other than "0" to
-    ''' "4" changes neither the order nor SortedBy.
+    ''' FieldName is a digit passed as a string. "0" sorts by Nazev. Vyrobek has no ICO, Kontakt,
+    ''' Ulice or Obec, so "1" to "4", like any other value, change neither the order nor SortedBy.
     ''' </summary>
     Public Sub Sort(ByVal FieldName As String)
 
@@ -72,17 +72,9 @@ Public Class VyrobekList
                 QuickSort("Nazev", 0, List.Count - 1)
                 mvarSortetBy = 0
             Case "1"
-                QuickSort("ICO", 0, List.Count - 1)
-                mvarSortetBy = 1
             Case "2"
-                QuickSort("Kontakt", 0, List.Count - 1)
-                mvarSortetBy = 2
             Case "3"
-                QuickSort("Ulice", 0, List.Count - 1)
-                mvarSortetBy = 3
             Case "4"
-                QuickSort("Obec", 0, List.Count - 1)
-                mvarSortetBy = 4
         End Select
     End Sub
 
@@ -225,7 +217,7 @@ Public Class VyrobekList
     End Property
 
     Function AddNew() As Object Implements IBindingList.AddNew
-        Dim Item As New Company
+        Dim Item As New Vyrobek
         List.Add(Item)
         Return Item
     End Function

@@ -105,4 +105,59 @@ Public Class CodebookTests
         Assert.Equal(1, reloaded.Count)
         Assert.Equal("Lukáš", reloaded(0).Jmeno)
     End Sub
+
+    ''' <summary>The names in list order, as a grid bound to the list shows them.</summary>
+    Public Shared Function Order(ByVal list As IEnumerable, ByVal field As String) As String
+        Return String.Join(",", list.Cast(Of Object).Select(Function(x) CStr(CallByName(x, field, CallType.Get))))
+    End Function
+
+    <Fact>
+    Public Sub CodebookListsSortByTheirOwnFieldsOnlyAndAddNewGivesTheirOwnType()
+        ' Products: "0" sorts by name; Vyrobek has no field for "1" to "4", so they change nothing.
+        Dim vyrobky As New VyrobekList
+        For Each n As String In {"Cep", "Abc", "Bod"}
+            vyrobky.Add(New Vyrobek With {.ID = n, .Nazev = n})
+        Next
+        For Each key As String In {"1", "2", "3", "4"}
+            vyrobky.Sort(key)
+            Assert.Equal("Cep,Abc,Bod", Order(vyrobky, "Nazev"))
+        Next
+        Assert.Equal(0, vyrobky.SortedBy)
+        vyrobky.Sort("0")
+        Assert.Equal("Abc,Bod,Cep", Order(vyrobky, "Nazev"))
+        Assert.IsType(Of Vyrobek)(vyrobky.AddNew())
+
+        ' Patients: "1" sorts by surname; Pacient has no contact field for "2".
+        Dim pacienti As New PacientList
+        For Each n As String In {"Cerny", "Adamova", "Bily"}
+            pacienti.Add(New Pacient With {.RC = n, .Prijmeni = n, .Ulice = n, .Mesto = n})
+        Next
+        pacienti.Sort("1")
+        pacienti.Sort("2")
+        Assert.Equal("Adamova,Bily,Cerny", Order(pacienti, "Prijmeni"))
+        Assert.Equal(1, pacienti.SortedBy)
+        Assert.IsType(Of Pacient)(pacienti.AddNew())
+
+        ' Technicians: "0" sorts by id and "1" by surname, as the grid's first two columns.
+        Dim technici As New TechnikList
+        For Each t As String() In {({"2", "Cech"}), ({"3", "Adler"}), ({"1", "Bartos"})}
+            technici.Add(New Technik With {.ID = t(0), .Prijmeni = t(1)})
+        Next
+        technici.Sort("0")
+        Assert.Equal("1,2,3", Order(technici, "ID"))
+        technici.Sort("1")
+        Assert.Equal("Adler,Bartos,Cech", Order(technici, "Prijmeni"))
+        technici.Sort("2")
+        Assert.Equal("Adler,Bartos,Cech", Order(technici, "Prijmeni"))
+        Assert.Equal(1, technici.SortedBy)
+        Assert.IsType(Of Technik)(technici.AddNew())
+    End Sub
+
+    <Fact>
+    Public Sub CompanyIsFoundByIcoPastACompanyWithoutOne()
+        Dim firmy As New CompanyList
+        firmy.Add(New Company With {.Nazev = "Bez ICO", .ICO = ""})
+        firmy.Add(New Company With {.Nazev = "Alfa", .ICO = "11111111"})
+        Assert.Equal("Alfa", firmy(11111111).Nazev)
+    End Sub
 End Class
