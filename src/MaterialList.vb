@@ -59,18 +59,12 @@ Public Class MaterialList
                 ' raises ItemChanged.
                 Me.QuickSort("Nazev", 0, List.Count - 1)
                 mvarSortetBy = 0
+            ' Material has no ICO, Kontakt, Ulice or Obec, so "1" to "4" change neither the order
+            ' nor SortedBy.
             Case "1"
-                Me.QuickSort("ICO", 0, List.Count - 1)
-                mvarSortetBy = 1
             Case "2"
-                Me.QuickSort("Kontakt", 0, List.Count - 1)
-                mvarSortetBy = 2
             Case "3"
-                Me.QuickSort("Ulice", 0, List.Count - 1)
-                mvarSortetBy = 3
             Case "4"
-                Me.QuickSort("Obec", 0, List.Count - 1)
-                mvarSortetBy = 4
 
         End Select
     End Sub
@@ -175,7 +169,7 @@ Public Class MaterialList
     End Property
 
     Public Function AddNew() As Object Implements System.ComponentModel.IBindingList.AddNew
-        Dim tmp As New Company
+        Dim tmp As New Material
         List.Add(tmp)
         Return tmp
     End Function
