@@ -61,27 +61,20 @@ Public Class PolozkaZakazkyList
 
 
     ''' <summary>
-    ''' Keys "0" to "4" are accepted, and any other key leaves the order and SortedBy unchanged.
+    ''' Key "0" sorts by id. PolozkaZakazky has no ICO, Kontakt, Ulice or Obec, so "1" to "4", like
+    ''' any other key, leave the order and SortedBy unchanged.
     ''' Each swap writes through List, so bound grids receive ItemChanged events during the sort.
     ''' </summary>
     Public Sub Sort(ByVal FieldName As String)
         Select Case FieldName
 
             Case "0"
-                QuickSort("Nazev", 0, List.Count - 1)
+                QuickSort("ID", 0, List.Count - 1)
                 mvarSortetBy = 0
             Case "1"
-                QuickSort("ICO", 0, List.Count - 1)
-                mvarSortetBy = 1
             Case "2"
-                QuickSort("Kontakt", 0, List.Count - 1)
-                mvarSortetBy = 2
             Case "3"
-                QuickSort("Ulice", 0, List.Count - 1)
-                mvarSortetBy = 3
             Case "4"
-                QuickSort("Obec", 0, List.Count - 1)
-                mvarSortetBy = 4
         End Select
     End Sub
 
@@ -178,7 +171,7 @@ Public Class PolozkaZakazkyList
     End Property
 
     Public Function AddNew() As Object Implements System.ComponentModel.IBindingList.AddNew
-        Dim oNew As New Laborator.Company
+        Dim oNew As New Laborator.PolozkaZakazky
         List.Add(oNew)
         Return oNew
     End Function

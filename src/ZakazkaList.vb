@@ -54,9 +54,10 @@ Public Class ZakazkaList
 
     Default Public ReadOnly Property ItemICO(ByVal index As Integer) As Company
         Get
-            For Each oTemp As Company In List
-                If oTemp.ICO = index Then
-                    ItemICO = oTemp
+            For Each oTemp As Zakazka In List
+                Dim oFirma As Company = oTemp.Zakaznik
+                If IsNumeric(oFirma.ICO) AndAlso oFirma.ICO = index Then
+                    ItemICO = oFirma
                     Exit For
                 End If
             Next
@@ -281,7 +282,7 @@ Public Class ZakazkaList
     End Property
 
     Public Overloads Function AddNew() As Object Implements System.ComponentModel.IBindingList.AddNew
-        Dim O As New Company
+        Dim O As New Zakazka
         List.Add(O)
         Return O
     End Function

@@ -146,4 +146,33 @@ Public Class OrderTests
             Assert.Equal({0.0, 2.0}, {items.Item(0).CenaMJ, items.Item(0).PocetMJ})
         Next
     End Sub
+
+    <Fact>
+    Public Sub ItemsSortByIdAndBothListsGiveTheirOwnType()
+        ' Order items: "0" sorts by id; PolozkaZakazky has no field for "1" to "4".
+        Dim items As New PolozkaZakazkyList
+        For Each id As String In {"2", "3", "1"}
+            items.Add(New PolozkaZakazky With {.id = id, .Nazev_vyrobku = "Vyrobek " & id})
+        Next
+        For Each key As String In {"1", "2", "3", "4"}
+            items.Sort(key)
+            Assert.Equal("2,3,1", CodebookTests.Order(items, "id"))
+        Next
+        items.Sort("0")
+        Assert.Equal("1,2,3", CodebookTests.Order(items, "id"))
+        Assert.Equal(0, items.SortedBy)
+        Assert.IsType(Of PolozkaZakazky)(items.AddNew())
+
+        ' Orders: the default indexer finds the customer by ICO, past a customer without one.
+        Dim bez As Company = NovaFirma("Bez ICO")
+        bez.ICO = ""
+        bez.IsEdit = True
+        bez.Update()
+        Dim alfa As Company = NovaFirma("Alfa")
+        Dim zakazky As New ZakazkaList
+        zakazky.Add(New Zakazka With {.ZakaznikID = bez.id})
+        zakazky.Add(New Zakazka With {.ZakaznikID = alfa.id})
+        Assert.Equal("Alfa", zakazky(11111111).Nazev)
+        Assert.IsType(Of Zakazka)(zakazky.AddNew())
+    End Sub
 End Class
