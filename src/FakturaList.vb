@@ -97,7 +97,7 @@ Public Class FakturaList
     End Property
 
     Public Function AddNew() As Object Implements System.ComponentModel.IBindingList.AddNew
-        Dim tmp As New Company
+        Dim tmp As New Faktura
         List.Add(tmp)
         Return tmp
     End Function

@@ -121,6 +121,11 @@ Public Class InvoiceTests
         s.LoadSetting()
         Return s.CisloFaktury
     End Function
+
+    <Fact>
+    Public Sub InvoiceListAddNewGivesAnInvoice()
+        Assert.IsType(Of Faktura)(New FakturaList().AddNew())
+    End Sub
 End Class
 
 ''' <summary>
