@@ -25,7 +25,7 @@ Public Class rptObratFirmy
    ''' <summary>
    ''' Indexed by month 1 to 12. Slot 0 stays 0 because Month never returns 0.
    ''' </summary>
-   Private Mesic(12) As Integer
+   Private Mesic(12) As Double
    Private Barvy(12) As Color
    ''' <summary>
    ''' Height in mm of one month row. The label, bar and amount of month i sit in row 13 - i.

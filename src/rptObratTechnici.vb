@@ -84,7 +84,7 @@ Public Class rptObratTechnici
       ''' <summary>
       ''' Indexed by month 1 to 12. Slot 0 is unused.
       ''' </summary>
-      Public Mesic() As Integer
+      Public Mesic() As Double
       ''' <summary>
       ''' Compared as text with the ID of each order's technician.
       ''' </summary>
