@@ -37,6 +37,7 @@ Public Class DBEnvelopes
                                ByVal Sender_Left As Int32, ByVal Sender_Top As Int32, ByVal Receiver_Left As Int32, _
                                ByVal Receiver_Top As Int32, ByVal Rotate As Boolean, _
                                ByVal Sender_Font As Font, ByVal Receiver_Font As Font, ByVal PrintImage As Boolean, ByVal ImageLogoTop As Int32, ByVal ImageLogoLeft As Int32, ByVal ImageLogoHeight As Int32, ByVal ImageLogoWidth As Int32) As Boolean
+        oDataSet.RejectChanges()
         oDataSet.ReadXml(DBListEnvelopes_filename)
         Dim oTable As DataTable = oDataSet.Tables("Envelopes")
         For Each row As DataRow In oTable.Rows
@@ -80,6 +81,7 @@ Public Class DBEnvelopes
                                ByVal Sender_Left As Int32, ByVal Sender_Top As Int32, ByVal Receiver_Left As Int32, _
                                ByVal Receiver_Top As Int32, ByVal Rotate As Boolean, _
                                ByVal Sender_Font As Font, ByVal Receiver_Font As Font, ByVal PrintImage As Boolean, ByVal ImageLogoTop As Int32, ByVal ImageLogoLeft As Int32, ByVal ImageLogoHeight As Int32, ByVal ImageLogoWidth As Int32) As Boolean
+        oDataSet.RejectChanges()
         oDataSet.ReadXml(DBListEnvelopes_filename)
         Dim oTable As DataTable = oDataSet.Tables("Envelopes")
         Dim oRow As DataRow
@@ -111,6 +113,7 @@ Public Class DBEnvelopes
     End Function
 
     Public Function DeletePage(ByVal Page_ID As String) As Boolean
+        oDataSet.RejectChanges()
         oDataSet.ReadXml(DBListEnvelopes_filename)
         Dim oTable As DataTable = oDataSet.Tables("Envelopes")
         For Each row As DataRow In oTable.Rows
@@ -129,6 +132,7 @@ Public Class DBEnvelopes
     Public Function GetAllRecords() As DataSet
         ' The caller gets the shared DataSet itself, not a copy, so later calls on this object
         ' refill the same instance.
+        oDataSet.RejectChanges()
         oDataSet.ReadXml(DBListEnvelopes_filename)
         Return oDataSet
     End Function

@@ -29,6 +29,7 @@ Public Class DBPagesLabel
                                ByVal PageSizeHeight As Int32, ByVal LeftCornerDistanc As Int32, ByVal UpCornerDistanc As Int32, _
                                ByVal ColumnsDistanc As Int32, ByVal RowsDistanc As Int32, ByVal ColumnsCount As Int32, ByVal RowsCount As Int32, _
                                ByVal PageLabelsFont As Font) As Boolean
+        oDataSet.RejectChanges()
         oDataSet.ReadXml(DBListPagesLabels_filename)
         Dim oTable As DataTable = oDataSet.Tables("PagesLabels")
         For Each row As DataRow In oTable.Rows
@@ -58,6 +59,7 @@ Public Class DBPagesLabel
                                ByVal PageSizeHeight As Int32, ByVal LeftCornerDistanc As Int32, ByVal UpCornerDistanc As Int32, _
                                ByVal ColumnsDistanc As Int32, ByVal RowsDistanc As Int32, ByVal ColumnsCount As Int32, ByVal RowsCount As Int32, _
                                ByVal PageLabelsFont As Font) As Boolean
+        oDataSet.RejectChanges()
         oDataSet.ReadXml(DBListPagesLabels_filename)
         Dim oTable As DataTable = oDataSet.Tables("PagesLabels")
         Dim oRow As DataRow
@@ -81,6 +83,7 @@ Public Class DBPagesLabel
     End Function
 
     Public Function DeletePage(ByVal Page_ID As String) As Boolean
+        oDataSet.RejectChanges()
         oDataSet.ReadXml(DBListPagesLabels_filename)
         Dim oTable As DataTable = oDataSet.Tables("PagesLabels")
         For Each row As DataRow In oTable.Rows
@@ -97,6 +100,7 @@ Public Class DBPagesLabel
 
     '//Ne transmitem setul de date
     Public Function GetAllRecords() As DataSet
+        oDataSet.RejectChanges()
         oDataSet.ReadXml(DBListPagesLabels_filename)
         Return oDataSet
     End Function

@@ -82,6 +82,39 @@ Public Class EnvelopeLabelTests
     End Sub
 
     <Fact>
+    Public Sub EnvelopeAndLabelFilesKeepEachTemplateOnceOverCallsOnOneObject()
+        Dim f As New Font("Arial", 10)
+        Dim env As New DBEnvelopes()
+        env.InsertPage("DL_110_220", 220, 110, 0, "R", "S", True, 10, 10, 90, 50, False, f, f, False, 10, 10, 50, 50)
+        env.UpdatePage("DL_110_220", 220, 110, 0, "R", "S", True, 10, 10, 100, 50, False, f, f, False, 10, 10, 50, 50)
+        env.DeletePage("C6_114_162")
+        Assert.Equal(4, env.GetAllRecords().Tables(0).Rows.Count)
+        Assert.Equal(4, env.GetAllRecords().Tables(0).Rows.Count)
+        Assert.Equal(4, New C_EnvelopesEng().GetEnvelopesAll().Count)
+
+        Dim labels As New DBPagesLabel()
+        labels.InsertPage("A4_3x8", "", 210, 297, 0, 12, 700, 370, 3, 8, f)
+        labels.InsertPage("A4_2x7", "", 210, 297, 0, 12, 1050, 420, 2, 7, f)
+        labels.UpdatePage("A4_3x8", "", 210, 297, 0, 15, 700, 370, 3, 8, f)
+        labels.DeletePage("A4_2x7")
+        Assert.Equal(2, labels.GetAllRecords().Tables(0).Rows.Count)
+        Assert.Equal(2, labels.GetAllRecords().Tables(0).Rows.Count)
+        Assert.Equal(2, New C_PageLabelsEng().GetPagesLabelsAll().Count)
+    End Sub
+
+    <Fact>
+    Public Sub EnvelopeFileWithoutPageLeftMarginIsReadOnceWithMarginZero()
+        File.WriteAllText(Application.StartupPath & "/Envelopes.xml", "<NewDataSet>" &
+            "<Envelopes><Page_ID>C6_114_162</Page_ID><PageSizeWidth>162</PageSizeWidth><PageSizeHeight>114</PageSizeHeight></Envelopes>" &
+            "<Envelopes><Page_ID>C5_162_229</Page_ID><PageSizeWidth>229</PageSizeWidth><PageSizeHeight>162</PageSizeHeight></Envelopes>" &
+            "</NewDataSet>")
+        Dim list As C_SeznamEnvelopes = New C_EnvelopesEng().GetEnvelopesAll()
+        Assert.Equal(2, list.Count)
+        Assert.Equal(0, list.ItemName("C5_162_229").PageLeftMargin)
+        Assert.Equal(2, New DBEnvelopes().GetAllRecords().Tables(0).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub EnvelopePageDrawsReceiverAndSenderOnlyWhenAsked()
         ' Positions are in millimetres; a bitmap's Graphics counts 100 units an inch.
         Dim report As New C_ReportObalky
