@@ -29,8 +29,8 @@ Public Class C_PageLabelsEng
             With C_oPageLabels
                 ' Page_ID is read outside the Try, so a null or bad value aborts the whole load.
                 .Page_ID = CStr(tmpRadkaZakazniku.Item("Page_ID"))
-                ' Any failing field ends this block silently. Later fields keep their defaults,
-                ' and the record is still added.
+                ' A field that cannot be read leaves the whole record out of the list, so no
+                ' layout with missing sizes or font is offered.
                 Try
                     .Address = CStr(IIf(IsDBNull(tmpRadkaZakazniku.Item("Address")), "", tmpRadkaZakazniku.Item("Address")))
                     .PageSizeWidth = CInt(tmpRadkaZakazniku.Item("PageSizeWidth"))
@@ -44,7 +44,7 @@ Public Class C_PageLabelsEng
                     .PageLabelsFont = Me.DeserializeFontObject(CStr(tmpRadkaZakazniku.Item("PageLabelsFont")))
 
                 Catch ex As Exception
-
+                    Continue For
                 End Try
                 ' Clearing the flags marks loaded rows as clean, and Add then raises no
                 ' RecordsCountChanged.
@@ -86,7 +86,7 @@ Public Class C_PageLabelsEng
                     ' assembly name.
                     Return GetType(Font).Assembly.GetType(typeName)
             End Select
-            ' Any other type stops deserialization, and the caller's Try swallows this.
+            ' Any other type stops deserialization, and the caller leaves that record out.
             Throw New System.Runtime.Serialization.SerializationException("Nepovolený typ: " & typeName)
         End Function
     End Class

@@ -115,6 +115,26 @@ Public Class EnvelopeLabelTests
     End Sub
 
     <Fact>
+    Public Sub LabelTemplateWithAnUnreadableSizeOrFontIsLeftOut()
+        Dim f As New Font("Arial", 10)
+        Dim labels As New DBPagesLabel()
+        labels.InsertPage("NoFont", "", 210, 297, 0, 12, 700, 370, 3, 8, f)
+        labels.InsertPage("NoWidth", "", 210, 297, 0, 12, 700, 370, 3, 8, f)
+        Dim ds As New DataSet()
+        ds.ReadXml(Application.StartupPath & "/PagesLabels.xml")
+        For Each row As DataRow In ds.Tables(0).Rows
+            If row("Page_ID").ToString() = "NoFont" Then row("PageLabelsFont") = "not a font"
+            If row("Page_ID").ToString() = "NoWidth" Then row("PageSizeWidth") = DBNull.Value
+        Next
+        ds.WriteXml(Application.StartupPath & "/PagesLabels.xml")
+
+        Dim list As C_SeznamPagesLabels = New C_PageLabelsEng().GetPagesLabelsAll()
+        Assert.Equal(1, list.Count)
+        Assert.Equal("1", list(0).Page_ID)
+        Assert.NotNull(list(0).PageLabelsFont)
+    End Sub
+
+    <Fact>
     Public Sub EnvelopePageDrawsReceiverAndSenderOnlyWhenAsked()
         ' Positions are in millimetres; a bitmap's Graphics counts 100 units an inch.
         Dim report As New C_ReportObalky
