@@ -301,16 +301,19 @@ Public Class frmObalky
     End Sub
 
     Private Sub btnToSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToSize.Click
-        ' There is no cap here. The scroll bar Maximum is 1000, and assigning a Value above it
-        ' throws, e.g. an image of 4000 px → 1016.
-        HScrollBarHeightImage.Value = PictureBox1.Image.Height / 3.937
-        HScrollBarWidthImage.Value = PictureBox1.Image.Width / 3.937
+        ' Capped at the scroll bar Maximum of 1000, since a Value above it throws, e.g. an image
+        ' of 4000 px → 1016 → 1000. With no logo loaded nothing changes.
+        If PictureBox1.Image Is Nothing Then Exit Sub
+        HScrollBarHeightImage.Value = Math.Min(PictureBox1.Image.Height / 3.937, HScrollBarHeightImage.Maximum)
+        HScrollBarWidthImage.Value = Math.Min(PictureBox1.Image.Width / 3.937, HScrollBarWidthImage.Maximum)
     End Sub
 
     Private Sub btnToScale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToScale.Click
         ' Sets the width from the current height while keeping the image's aspect ratio, e.g.
-        ' height 40 and a 300×200 px image → width 60.
-        HScrollBarWidthImage.Value = (HScrollBarHeightImage.Value * PictureBox1.Image.Width) / PictureBox1.Image.Height
+        ' height 40 and a 300×200 px image → width 60, capped at the scroll bar Maximum. With no
+        ' logo loaded nothing changes.
+        If PictureBox1.Image Is Nothing Then Exit Sub
+        HScrollBarWidthImage.Value = Math.Min((HScrollBarHeightImage.Value * PictureBox1.Image.Width) / PictureBox1.Image.Height, HScrollBarWidthImage.Maximum)
     End Sub
 
     Private Sub HScrollBarHeightImage_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HScrollBarHeightImage.ValueChanged
