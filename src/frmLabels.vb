@@ -271,6 +271,7 @@ Public Class frmLabels
             PrintPrv.Document.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize(Me.cbTemplates.Text, CInt(CDbl(lblWidthPage.Text) * 100 / 25.4), CInt(CDbl(lblHeightPage.Text) * 100 / 25.4))
             PrintPrv.ShowDialog()
         End If
+        PrintPrv.Dispose()
     End Sub
 
     Private Sub report_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)

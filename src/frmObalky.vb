@@ -52,6 +52,7 @@ Public Class frmObalky
             print_form.ShowDialog()
 
         End If
+        print_form.Dispose()
 
         ' ## PrintDialog ##
 
@@ -76,7 +77,8 @@ Public Class frmObalky
             ' The same margin stays in millimetres here and is added to the content offsets below,
             ' so text and logo move by the amount the paper was widened.
             nLnftMrgnJstfctn = lblPageLeftMargin.Text
-            report.DefaultPageSettings.PaperSize.Width = report.DefaultPageSettings.PaperSize.Width + nPgWdthPage
+            ' The width is rebuilt from the page size, so printing again from one preview does not widen it twice.
+            report.DefaultPageSettings.PaperSize.Width = IIf(cbRotate90.Checked, lblHeightPage.Text, lblWidthPage.Text) * 100 / 25.4 + nPgWdthPage
             ' Posunu rozměr stránek aby to tiskl OK
         End If
 
@@ -140,9 +142,13 @@ Public Class frmObalky
 
         txtImagePath.Text = o_setting.PathLogoFile
 
-        If Not (o_setting.PathLogoFile = "") Then
+        ' A logo file that is gone or unreadable is not shown; the rest of Load still runs.
+        If System.IO.File.Exists(o_setting.PathLogoFile) Then
             PictureBox1.ImageLocation = o_setting.PathLogoFile
-            PictureBox1.Load()
+            Try
+                PictureBox1.Load()
+            Catch ex As Exception
+            End Try
         End If
 
         ' Templates are matched by name. Save stores the trimmed combo text as Last_Used_ID.
