@@ -181,10 +181,13 @@ Public Class frmFaktury
     End Sub
 
     ''' <summary>
-    ''' The event arguments are ignored, so this always edits the current row.
+    ''' The event arguments are ignored, so this always edits the current row, and only while Open
+    ''' is enabled.
     ''' </summary>
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        OpenToolStripButton_Click(sender, e)
+        If OpenToolStripButton.Enabled Then
+            OpenToolStripButton_Click(sender, e)
+        End If
     End Sub
 
     Private Sub DataGridView1_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.CurrentCellChanged

@@ -81,8 +81,10 @@ Public Class frmMaterial
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        ' Reuses the edit path without checking whether the Open button is enabled.
-        OpenToolStripButton_Click(sender, e)
+        ' Follows the Open button, so a double-click on an empty list opens nothing.
+        If OpenToolStripButton.Enabled Then
+            OpenToolStripButton_Click(sender, e)
+        End If
     End Sub
 
     Private Sub DataGridView1_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.CurrentCellChanged

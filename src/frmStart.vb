@@ -148,8 +148,10 @@ Public Class frmStart
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        ' Double-clicking a row opens the order in edit mode.
-        Me.OpenToolStripButton_Click(sender, e)
+        ' Double-clicking a row opens the order in edit mode, only while Open is enabled.
+        If Me.OpenToolStripButton.Enabled Then
+            Me.OpenToolStripButton_Click(sender, e)
+        End If
     End Sub
 
     Private Sub NastaveníProgramuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NastaveníProgramuToolStripMenuItem.Click

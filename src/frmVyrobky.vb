@@ -63,8 +63,11 @@ Public Class frmVyrobky
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        ' Double-clicking a cell opens the product in Edit mode, the same as the Open button.
-        OpenToolStripButton_Click(sender, e)
+        ' Double-clicking a cell opens the product in Edit mode, the same as the Open button, and
+        ' only while that button is enabled.
+        If OpenToolStripButton.Enabled Then
+            OpenToolStripButton_Click(sender, e)
+        End If
     End Sub
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick

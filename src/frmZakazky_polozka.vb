@@ -179,8 +179,10 @@ Public Class frmZakazky_polozka
 
         Dim oPolozkaZakazky_polozka As New frmPolozkaZakazky_polozka
         oPolozkaZakazky_polozka.Rezim = frmPolozkaZakazky_polozka.Rezimy.Edit
-        ' The grid allows only one selected full row, so Current is the highlighted item.
+        ' The grid allows only one selected full row, so Current is the highlighted item. An order
+        ' without items has no Current, so nothing opens.
         Dim bm As BindingManagerBase = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
+        If bm.Count = 0 Then Exit Sub
         oPolozkaZakazky_polozka.oPolozkaZakazky = CType(bm.Current, PolozkaZakazky)
         If oPolozkaZakazky_polozka.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             oZakazka.Cena = 0
@@ -196,6 +198,7 @@ Public Class frmZakazky_polozka
         Dim oPolozkaZakazky_polozka As New frmPolozkaZakazky_polozka
         oPolozkaZakazky_polozka.Rezim = frmPolozkaZakazky_polozka.Rezimy.Delete
         Dim bm As BindingManagerBase = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
+        If bm.Count = 0 Then Exit Sub
         oPolozkaZakazky_polozka.oPolozkaZakazky = CType(bm.Current, PolozkaZakazky)
         If oPolozkaZakazky_polozka.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             oZakazka.Cena = 0
@@ -211,6 +214,7 @@ Public Class frmZakazky_polozka
         Dim oPolozkaZakazky_polozka As New frmPolozkaZakazky_polozka
         oPolozkaZakazky_polozka.Rezim = frmPolozkaZakazky_polozka.Rezimy.View
         Dim bm As BindingManagerBase = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
+        If bm.Count = 0 Then Exit Sub
         oPolozkaZakazky_polozka.oPolozkaZakazky = CType(bm.Current, PolozkaZakazky)
         If oPolozkaZakazky_polozka.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             DataGridView1.Refresh()
