@@ -40,7 +40,9 @@ Public Class frmVyberFirmu
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         ' This reuses the OK logic so SelectedMember is set the same way as by the button.
         cmdOK_Click(sender, e)
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        If Me.DialogResult <> Windows.Forms.DialogResult.Cancel Then
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        End If
         Me.Close()
     End Sub
 

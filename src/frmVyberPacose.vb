@@ -15,9 +15,11 @@ Public Class frmVyberPacose
         ' Set before DataSource so only the designer columns show.
         DataGridView1.AutoGenerateColumns = False
         DataGridView1.DataSource = oList
-        ' DefaultMember must be set before the form loads.
+        ' DefaultMember must be set before the form loads. The position moves too, because
+        ' cmdOK_Click reads oBM.Current, not the grid highlight.
         If Not DefaultMember Is Nothing Then
             DataGridView1.Rows(oList.GetIndex(DefaultMember)).Selected = True
+            DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember).Position = oList.GetIndex(DefaultMember)
         End If
 
     End Sub

@@ -30,6 +30,8 @@ Public Class frmVyberTechnika
             ' The row is picked by its index in oList, so the grid order must match the list
             ' order.
             Me.DataGridView1.Rows(oList.GetIndex(DefaultMember)).Selected = True
+            ' cmdOK reads the binding manager's Current, so the position is set as well.
+            Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember).Position = oList.GetIndex(DefaultMember)
         End If
 
     End Sub
@@ -52,12 +54,14 @@ Public Class frmVyberTechnika
 
     ''' <summary>
     ''' Double-click behaves like the OK button. The grid has no DialogResult of its own, so it is
-    ''' set here.
+    ''' set here, unless cmdOK_Click cancelled.
     ''' </summary>
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
 
         Call cmdOK_Click(sender, e)
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        If Me.DialogResult <> Windows.Forms.DialogResult.Cancel Then
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        End If
         Me.Close()
     End Sub
 

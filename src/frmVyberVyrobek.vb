@@ -34,6 +34,8 @@ Public Class frmVyberVyrobek
             ' The row is picked by its index in oList, so the grid order must match the list
             ' order.
             Me.DataGridView1.Rows(Me.oList.GetIndex(Me.DefaultMember)).Selected = True
+            ' cmdOK reads oCm.Current, so the position is set as well.
+            oCm.Position = Me.oList.GetIndex(Me.DefaultMember)
         End If
 
     End Sub
@@ -56,11 +58,13 @@ Public Class frmVyberVyrobek
 
     ''' <summary>
     ''' Double-click behaves like the OK button. The grid has no DialogResult of its own, so it is
-    ''' set here.
+    ''' set here, unless cmdOK_Click cancelled.
     ''' </summary>
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         cmdOK_Click(sender, e)
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        If Me.DialogResult <> Windows.Forms.DialogResult.Cancel Then
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        End If
         Me.Close()
     End Sub
 
