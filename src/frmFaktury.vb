@@ -69,6 +69,7 @@ Public Class frmFaktury
         If frmDet.ShowDialog = Windows.Forms.DialogResult.OK Then
         End If
         DataGridView1.Refresh()
+        frmDet.Dispose()
     End Sub
 
     Private Sub DeleteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripButton.Click
@@ -177,6 +178,7 @@ Public Class frmFaktury
             PrintForm.Name = "Tisk faktury"
             PrintForm.ShowDialog()
         End If
+        PrintForm.Dispose()
 
     End Sub
 
@@ -240,6 +242,7 @@ Public Class frmFaktury
             PrintForm.Name = "Tisk faktury"
             PrintForm.ShowDialog()
         End If
+        PrintForm.Dispose()
 
     End Sub
 

@@ -17,8 +17,7 @@ Public Class frmFirmy_polozka
     Private Sub frmPacienti_polozka_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Bound before the mode checks, so oMember must be set before the form loads. Edits in
-        ' this box reach oMember directly, not through LoadFromForm, and FormReadOnly does not
-        ' lock it.
+        ' this box reach oMember directly, not through LoadFromForm; FormReadOnly locks it.
         txtText.DataBindings.Add("Text", oMember, "NavrhovanyTextFaktury")
 
         If Rezim = Rezimy.Edit Or _
@@ -98,6 +97,7 @@ Public Class frmFirmy_polozka
         txtUlice.ReadOnly = True
         txtMesto.ReadOnly = True
         txtPSC.ReadOnly = True
+        txtText.ReadOnly = True
         chkDeleted.Enabled = False
     End Sub
 

@@ -31,6 +31,7 @@ Public Class frmMaterial
             ' Refresh only repaints; it does not reload the list.
             DataGridView1.Refresh()
         End If
+        frmPolozka.Dispose()
 
     End Sub
 
@@ -47,6 +48,7 @@ Public Class frmMaterial
         If frmPolozka.ShowDialog = Windows.Forms.DialogResult.OK Then
             DataGridView1.Refresh()
         End If
+        frmPolozka.Dispose()
     End Sub
 
     Private Sub NewToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NewToolStripButton.Click
@@ -63,6 +65,7 @@ Public Class frmMaterial
         If frmPolozka.ShowDialog = Windows.Forms.DialogResult.OK Then
             DataGridView1.Refresh()
         End If
+        frmPolozka.Dispose()
     End Sub
 
     Private Sub ViewToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewToolStripButton.Click
@@ -78,6 +81,7 @@ Public Class frmMaterial
         If frmPolozka.ShowDialog = Windows.Forms.DialogResult.OK Then
             DataGridView1.Refresh()
         End If
+        frmPolozka.Dispose()
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick

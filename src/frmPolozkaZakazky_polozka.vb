@@ -137,7 +137,7 @@ Public Class frmPolozkaZakazky_polozka
     Private Sub txtPocetMJ_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPocetMJ.KeyPress
         e.Handled = True
         'chceme aby to bylo jen cisilco plus tecka nebo carka
-        If e.KeyChar = "." Or e.KeyChar = "," Or IsNumeric(e.KeyChar) Then
+        If e.KeyChar = "." Or e.KeyChar = "," Or IsNumeric(e.KeyChar) Or e.KeyChar = ChrW(8) Then
             e.Handled = False
         End If
         'pokud mas enter tak skoc na OK

@@ -365,7 +365,7 @@ Public Class frmStart
         ' change additional settings
 
         aform = frmTisk.FindForm
-        aform.Text = "Tisk obratu firmy - prohlížení před tiskem"
+        aform.Text = "Tisk obratů techniků - prohlížení před tiskem"
         aform.Icon = Me.Icon
 
         PrintDialog1.PrinterSettings.Copies = 1

@@ -74,6 +74,7 @@ Public Class frmZakazky_polozka
     Private Sub FormReadOnly()
         btnPacientVyber.Enabled = False
         btnZakaznikVyber.Enabled = False
+        btnTechnikVyber.Enabled = False
         dtpZadani.Enabled = False
         dtpDokonceni.Enabled = False
         cbStav.Enabled = False
