@@ -118,7 +118,9 @@ Public Class frmFirmy
 
  
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        OpenToolStripButton_Click(sender, e)
+        If OpenToolStripButton.Enabled Then
+            OpenToolStripButton_Click(sender, e)
+        End If
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick

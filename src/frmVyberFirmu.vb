@@ -15,7 +15,8 @@ Public Class frmVyberFirmu
         Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.DataSource = oCompanyList
 
-        If DefaultMember IsNot Nothing Then
+        ' GetIndex gives Count for a company no longer in the list, which then gets no default row.
+        If DefaultMember IsNot Nothing AndAlso oCompanyList.GetIndex(DefaultMember) < oCompanyList.Count Then
             ' Position is set too, so pressing OK without touching the grid returns DefaultMember.
             Me.DataGridView1.Rows(oCompanyList.GetIndex(DefaultMember)).Selected = True
             Dim oBindingManager As BindingManagerBase = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)

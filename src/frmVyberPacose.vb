@@ -17,7 +17,7 @@ Public Class frmVyberPacose
         DataGridView1.DataSource = oList
         ' DefaultMember must be set before the form loads. The position moves too, because
         ' cmdOK_Click reads oBM.Current, not the grid highlight.
-        If Not DefaultMember Is Nothing Then
+        If Not DefaultMember Is Nothing AndAlso oList.GetIndex(DefaultMember) < oList.Count Then
             DataGridView1.Rows(oList.GetIndex(DefaultMember)).Selected = True
             DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember).Position = oList.GetIndex(DefaultMember)
         End If

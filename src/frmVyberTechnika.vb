@@ -26,7 +26,7 @@ Public Class frmVyberTechnika
         Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.DataSource = oList
 
-        If Not DefaultMember Is Nothing Then
+        If Not DefaultMember Is Nothing AndAlso oList.GetIndex(DefaultMember) < oList.Count Then
             ' The row is picked by its index in oList, so the grid order must match the list
             ' order.
             Me.DataGridView1.Rows(oList.GetIndex(DefaultMember)).Selected = True

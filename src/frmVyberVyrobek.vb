@@ -28,7 +28,7 @@ Public Class frmVyberVyrobek
         Me.DataGridView1.AutoGenerateColumns = False
         Me.DataGridView1.DataSource = oList
 
-        If Not Me.DefaultMember Is Nothing Then
+        If Not Me.DefaultMember Is Nothing AndAlso Me.oList.GetIndex(Me.DefaultMember) < Me.oList.Count Then
             Dim oCm As BindingManagerBase
             oCm = Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
             ' The row is picked by its index in oList, so the grid order must match the list
