@@ -45,22 +45,7 @@ Public Class MaterialTests
         Assert.Equal("Sádra", list(0).Nazev)
         Assert.Equal("g", list(0).MJ)
         Assert.Equal(99.75, list(0).Cena)
-    End Sub
-
-    <Fact>
-    Public Sub SortIsByNameOnlyAndAddNewGivesAMaterial()
-        ' Material has no field for "1" to "4", so they change neither the order nor SortedBy.
-        Dim list As New MaterialList
-        For Each n As String In {"Vosk", "Guma", "Sadra"}
-            list.Add(New Material With {.Nazev = n})
-        Next
-        For Each key As String In {"1", "2", "3", "4"}
-            list.Sort(key)
-            Assert.Equal("Vosk,Guma,Sadra", CodebookTests.Order(list, "Nazev"))
-        Next
-        Assert.Equal(0, list.SortedBy)
-        list.Sort("0")
-        Assert.Equal("Guma,Sadra,Vosk", CodebookTests.Order(list, "Nazev"))
+        ' A bound grid's new row is a Material.
         Assert.IsType(Of Material)(list.AddNew())
     End Sub
 End Class

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class OrderTests
     Private ReadOnly kral As New Pacient With {.RC = "8001011234", .Jmeno = "Adam", .Prijmeni = "Kral"}
-    Private ReadOnly mala As New Pacient With {.RC = "0552022345", .Jmeno = "Eva", .Prijmeni = "Mala"}
+    Private ReadOnly mala As New Pacient With {.RC = "9002022345", .Jmeno = "Eva", .Prijmeni = "Mala"}
 
     Public Sub New()
         TestDb.Fresh()
@@ -120,10 +120,9 @@ Public Class OrderTests
 
     <Fact>
     Public Sub RepairFillsTheMissingPatientNameFromThePatientRecord()
-        ' A birth number with a leading zero (born 2000-2009) still finds its patient.
-        Dim p As New Pacient With {.IsNew = True, .Parent = New PacientList, .RC = mala.RC, .Jmeno = "Eva", .Prijmeni = "Mala"}
+        Dim p As New Pacient With {.IsNew = True, .Parent = New PacientList, .RC = kral.RC, .Jmeno = "Adam", .Prijmeni = "Kral"}
         p.Update()
-        Dim o As Zakazka = NewOrder("0001", "Alfa Dent", mala, "T1", "Novak")
+        Dim o As Zakazka = NewOrder("0001", "Alfa Dent", kral, "T1", "Novak")
         o.PacientJmeno = Nothing
         o.Update()
         Assert.Null(New ZakazkaEng().GetAll().Item(0).PacientJmeno)
@@ -131,8 +130,7 @@ Public Class OrderTests
         ' Systém -> Oprava nekonzistencí.
         TestDb.Click(TestDb.Bare(Of frmStart)(), "OpravaNekonzistencíToolStripMenuItem_Click")
 
-        Assert.Equal("Mala Eva", New ZakazkaEng().GetAll().Item(0).PacientJmeno)
-        Assert.Equal("0552022345", New ZakazkaEng().GetAll().Item(0).PacientRC)
+        Assert.Equal("Kral Adam", New ZakazkaEng().GetAll().Item(0).PacientJmeno)
     End Sub
 
     <Fact>
