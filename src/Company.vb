@@ -66,14 +66,14 @@ Public Class Company
             Parent = mvarParent
         End Get
         Set(ByVal vData As CompanyList)
-            ' Can be set only once. A second assignment raises -2147189360, so the owning list
+            ' Can be set only once. A second assignment raises vbObjectError + 32144, so the owning list
             ' cannot change.
             If mvarParent Is Nothing Then
                 'set the value
                 mvarParent = vData
             Else
                 'error
-                Err.Raise(-2147189360, , "Parent property is read-only")
+                Err.Raise(vbObjectError + 32144, , "Parent property is read-only")
             End If
         End Set
     End Property
@@ -414,10 +414,7 @@ Public Class Company
     End Function
 
     Public Function Load() As Boolean
-        Dim result As Boolean = False
-
-        result = True
-        Return result
+        Return True
     End Function
 
     Public Function Unload() As Boolean

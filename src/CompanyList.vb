@@ -51,14 +51,13 @@ Public Class CompanyList
         RaiseEvent RecordsCountChanged()
     End Sub
 
-    Default Public ReadOnly Property ItemICO(ByVal index As Integer) As Company
+    Default Public ReadOnly Property ItemICO(ByVal nICO As Integer) As Company
         Get
             Dim oCompItem As Company
-            Dim i As Integer = 0
 
             For Each orecord As Company In List
-                If (IsNumeric(orecord.ICO) AndAlso orecord.ICO = index) Then
-                    oCompItem = CType(orecord, Company)
+                If (IsNumeric(orecord.ICO) AndAlso orecord.ICO = nICO) Then
+                    oCompItem = orecord
                     Exit For
                 End If
             Next
@@ -232,7 +231,7 @@ Public Class CompanyList
         End Get
     End Property
 
-#Region "IBingingList"
+#Region "IBindingList"
 
     Public Event ListChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Implements System.ComponentModel.IBindingList.ListChanged
 
@@ -315,7 +314,7 @@ Public Class CompanyList
         If FindText = "" Then Return retval
 
         For i As Integer = 0 To List.Count - 1
-            oCompItem = CType(Me.Item(i), Company)
+            oCompItem = Me.Item(i)
             If FindField = CompanyListFindBy.Prijmeni Then
                 ' The length check keeps Substring from throwing on values shorter than the search
                 ' text. A field holding Nothing fails here.

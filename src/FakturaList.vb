@@ -68,7 +68,7 @@ Public Class FakturaList
         End Get
     End Property
 
-#Region "IBingingList"
+#Region "IBindingList"
 
     Public Event ListChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Implements System.ComponentModel.IBindingList.ListChanged
 

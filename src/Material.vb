@@ -23,7 +23,7 @@ Public Class Material
         Set(ByVal vData As MaterialList)
             ' Parent can be assigned once. A second assignment raises a run-time error, even with
             ' the same list.
-            If mvarParent Is Nothing Then mvarParent = vData Else Err.Raise(-2147189360, , "Parent property is read-only")
+            If mvarParent Is Nothing Then mvarParent = vData Else Err.Raise(vbObjectError + 32144, , "Parent property is read-only")
         End Set
     End Property
     Public ReadOnly Property Dirty() As Boolean

@@ -140,7 +140,7 @@ Public Class MaterialList
         End Get
     End Property
 
-#Region "IBingingList"
+#Region "IBindingList"
 
     Public Event ListChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Implements System.ComponentModel.IBindingList.ListChanged
 

@@ -64,14 +64,14 @@ Public Class PacientList
     ''' </summary>
     Public Function GetIndex(ByRef oPacient As Laborator.Pacient) As Integer
         Dim objMember As Laborator.Pacient
-        Dim mvartemp As Integer = 0
+        Dim i As Integer = 0
         For Each objMember In List
             If objMember.RC = oPacient.RC Then
                 Exit For
             End If
-            mvartemp = mvartemp + 1
+            i = i + 1
         Next
-        Return mvartemp
+        Return i
     End Function
 
     ''' <summary>
@@ -103,30 +103,30 @@ Public Class PacientList
     ''' Prijmeni starts with FindText, or -1. An empty FindText returns -1 at once.
     ''' </summary>
     Public Function Find(ByVal FindText As String, ByVal FindField As PacientListFindBy) As Integer
-        Dim mvarTemp As Integer = -1 'Not found
+        Dim i As Integer = -1 'Not found
 
-        If FindText = "" Then Return mvarTemp
+        If FindText = "" Then Return i
 
         Dim currentRow As Laborator.Pacient
-        Dim mvarLength As Integer
-        For mvarTemp = 0 To List.Count - 1
-            currentRow = Me.Item(mvarTemp)
+        Dim nLength As Integer
+        For i = 0 To List.Count - 1
+            currentRow = Me.Item(i)
             Select Case FindField
                 Case PacientListFindBy.RC
                     ' The length check keeps Substring inside the field, so a field shorter than
                     ' FindText cannot match.
                     If FindText.Length <= currentRow.RC.Length Then
-                        mvarLength = FindText.Length
-                        If currentRow.RC.Substring(0, mvarLength).ToLower.CompareTo(FindText.ToLower) = 0 Then
-                            Return mvarTemp
+                        nLength = FindText.Length
+                        If currentRow.RC.Substring(0, nLength).ToLower.CompareTo(FindText.ToLower) = 0 Then
+                            Return i
                         End If
                     End If
                 ' Any FindField other than RC searches Prijmeni.
                 Case Else
                     If FindText.Length <= currentRow.Prijmeni.Length Then
-                        mvarLength = FindText.Length
-                        If currentRow.Prijmeni.Substring(0, mvarLength).ToLower.CompareTo(FindText.ToLower) = 0 Then
-                            Return mvarTemp
+                        nLength = FindText.Length
+                        If currentRow.Prijmeni.Substring(0, nLength).ToLower.CompareTo(FindText.ToLower) = 0 Then
+                            Return i
                         End If
                     End If
             End Select

@@ -143,17 +143,17 @@ Public Class TechnikList
     ''' </summary>
     Private Function Partition(ByVal FieldName As String, ByVal nLower As Integer, ByVal nUpper As Integer) As Integer
         'Partition List
-        Dim nPivot As Object
+        Dim Pivot As Object
         Dim nLeft As Integer
         Dim nRight As Integer
-        Dim nTemp As Object
+        Dim Temp As Object
 
         nLeft = nLower + 1
         Select Case FieldName
             Case "ID"
-                nPivot = Item(nLower).ID
+                Pivot = Item(nLower).ID
             Case "PRIJMENI"
-                nPivot = Item(nLower).Prijmeni
+                Pivot = Item(nLower).Prijmeni
         End Select
         nRight = nUpper
 
@@ -161,37 +161,37 @@ Public Class TechnikList
             While (nLeft <= nRight)
                 Select Case FieldName
                     Case "ID"
-                        If (Item(nLeft).ID.CompareTo(nPivot) > 0) Then Exit While
+                        If (Item(nLeft).ID.CompareTo(Pivot) > 0) Then Exit While
                     Case "PRIJMENI"
-                        If (Item(nLeft).Prijmeni.CompareTo(nPivot) > 0) Then Exit While
+                        If (Item(nLeft).Prijmeni.CompareTo(Pivot) > 0) Then Exit While
                 End Select
                 nLeft = nLeft + 1
             End While
             While (nLeft <= nRight)
                 Select Case FieldName
                     Case "ID"
-                        If (Item(nRight).ID.CompareTo(nPivot) <= 0) Then Exit While
+                        If (Item(nRight).ID.CompareTo(Pivot) <= 0) Then Exit While
                     Case "PRIJMENI"
-                        If (Item(nRight).Prijmeni.CompareTo(nPivot) <= 0) Then Exit While
+                        If (Item(nRight).Prijmeni.CompareTo(Pivot) <= 0) Then Exit While
                 End Select
                 nRight = nRight - 1
             End While
 
             If nLeft < nRight Then
                 'Swap Items
-                nTemp = Item(nLeft)
+                Temp = Item(nLeft)
                 ' Writing through List raises OnSetComplete, so every swap sends an ItemChanged
                 ' notification to bound controls.
-                List(nLeft) = CType(Item(nRight), Technik)
-                List(nRight) = nTemp
+                List(nLeft) = Item(nRight)
+                List(nRight) = Temp
                 nLeft = nLeft + 1
                 nRight = nRight - 1
             End If
         End While
         'When nLeft >= nRight, nRight = index
-        nTemp = Item(nLower)
-        List(nLower) = CType(Item(nRight), Technik)
-        List(nRight) = nTemp
+        Temp = Item(nLower)
+        List(nLower) = Item(nRight)
+        List(nRight) = Temp
         Return nRight
     End Function
 
@@ -201,7 +201,7 @@ Public Class TechnikList
         End Get
     End Property
 
-#Region "Intrface Implementation - IList Di"
+#Region "IBindingList"
     Event ListChanged As ListChangedEventHandler Implements IBindingList.ListChanged
 
     ReadOnly Property SupportsChangeNotification As Boolean Implements IBindingList.SupportsChangeNotification

@@ -96,21 +96,21 @@ Public Class VyrobekList
     ''' <summary>
     ''' The pivot is the first element's Nazev. Afterwards, elements before the returned index
     ''' compare &lt;= pivot and those after compare &gt; pivot, using culture-sensitive
-    ''' String.CompareTo. Example on names [C,A,D,B]: C and B... rather D and B are swapped to give
+    ''' String.CompareTo. Example on names [C,A,D,B]: D and B are swapped to give
     ''' [C,A,B,D], then the pivot moves to index 2, giving [B,A,C,D] and returning 2.
     ''' </summary>
     Private Function Partition(ByVal FieldName As String, ByVal nLower As Integer, ByVal nUpper As Integer) As Integer
         'Partition List
-        Dim nPivot As Object
+        Dim Pivot As Object
         Dim nLeft As Integer
         Dim nRight As Integer
-        Dim nTemp As Object
+        Dim Temp As Object
 
         nLeft = nLower + 1
 
         Select Case FieldName
             Case "Nazev"
-                nPivot = Item(nLower).Nazev
+                Pivot = Item(nLower).Nazev
         End Select
         nRight = nUpper
 
@@ -119,33 +119,33 @@ Public Class VyrobekList
             While (nLeft <= nRight)
                 Select Case FieldName
                     Case "Nazev"
-                        If (Item(nLeft).Nazev.CompareTo(nPivot) > 0) Then Exit While
+                        If (Item(nLeft).Nazev.CompareTo(Pivot) > 0) Then Exit While
                 End Select
                 nLeft = nLeft + 1
             End While
             While (nLeft <= nRight)
                 Select Case FieldName
                     Case "Nazev"
-                        If (Item(nRight).Nazev.CompareTo(nPivot) <= 0) Then Exit While
+                        If (Item(nRight).Nazev.CompareTo(Pivot) <= 0) Then Exit While
                 End Select
                 nRight = nRight - 1
             End While
 
             If nLeft < nRight Then
                 'Swap Items
-                nTemp = Item(nLeft)
+                Temp = Item(nLeft)
                 ' Each assignment through List raises OnSetComplete, so a sort sends one
                 ' ItemChanged per swapped position.
-                List(nLeft) = CType(Item(nRight), Vyrobek)
-                List(nRight) = nTemp
+                List(nLeft) = Item(nRight)
+                List(nRight) = Temp
                 nLeft = nLeft + 1
                 nRight = nRight - 1
             End If
         End While
         'When nLeft >= nRight, nRight = index
-        nTemp = Item(nLower)
-        List(nLower) = CType(Item(nRight), Vyrobek)
-        List(nRight) = nTemp
+        Temp = Item(nLower)
+        List(nLower) = Item(nRight)
+        List(nRight) = Temp
         Return nRight
     End Function
     Public ReadOnly Property SortedBy() As Integer
@@ -188,7 +188,7 @@ Public Class VyrobekList
         Return -1
     End Function
 
-#Region "Intrface Implementation - IList Di"
+#Region "IBindingList"
     Event ListChanged As ListChangedEventHandler Implements IBindingList.ListChanged
 
     ReadOnly Property SupportsChangeNotification As Boolean Implements IBindingList.SupportsChangeNotification

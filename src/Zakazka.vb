@@ -36,7 +36,7 @@ Public Class Zakazka
             If mvarParent Is Nothing Then
                 mvarParent = Value
             Else
-                Err.Raise(&H80047D90, , "Parent property is read-only")
+                Err.Raise(vbObjectError + 32144, , "Parent property is read-only")
             End If
         End Set
     End Property
@@ -191,7 +191,7 @@ Public Class Zakazka
     End Property
     Public Property PacientRC() As String
         Get
-            Return CStr(mvarPacientRC)
+            Return mvarPacientRC
         End Get
         Set(ByVal Value As String)
             mvarPacientRC = Value

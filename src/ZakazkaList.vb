@@ -52,11 +52,11 @@ Public Class ZakazkaList
         RaiseEvent RecordsCountChanged()
     End Sub
 
-    Default Public ReadOnly Property ItemICO(ByVal index As Integer) As Company
+    Default Public ReadOnly Property ItemICO(ByVal nICO As Integer) As Company
         Get
             For Each oTemp As Zakazka In List
                 Dim oFirma As Company = oTemp.Zakaznik
-                If IsNumeric(oFirma.ICO) AndAlso oFirma.ICO = index Then
+                If IsNumeric(oFirma.ICO) AndAlso oFirma.ICO = nICO Then
                     ItemICO = oFirma
                     Exit For
                 End If
