@@ -229,7 +229,7 @@ Public Class C_PageLabels
         If IsEdit Then
             Try
                 If (Not oPage.UpdatePage(Page_ID, Address, PageSizeWidth, PageSizeHeight, LeftCornerDistanc, UpCornerDistanc, ColumnsDistanc, RowsDistanc, ColumnsCount, RowsCount, PageLabelsFont)) Then
-                    MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, CType("Chyba aplikace !", String))
+                    MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, "Chyba aplikace !")
                     ' Exit Try skips clearing the flag, so the record stays dirty and is retried
                     ' on the next Update.
                     Exit Try
@@ -247,7 +247,7 @@ Public Class C_PageLabels
             If Parent.IsUnique(Me) Then
                 Try
                     If (Not oPage.InsertPage(Page_ID, Address, PageSizeWidth, PageSizeHeight, LeftCornerDistanc, UpCornerDistanc, ColumnsDistanc, RowsDistanc, ColumnsCount, RowsCount, PageLabelsFont)) Then
-                        MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, CType("Chyba aplikace !", String))
+                        MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, "Chyba aplikace !")
                         Exit Try
                     End If
                     IsNew = False
@@ -262,7 +262,7 @@ Public Class C_PageLabels
         If IsDeleted Then
             Try
                 If (Not oPage.DeletePage(Page_ID)) Then
-                    MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, CType("Chyba aplikace !", String))
+                    MsgBox("Změna údajů se nezdařila.", MsgBoxStyle.Exclamation, "Chyba aplikace !")
                     Exit Try
                 End If
                 ' IsDeleted must still be True here so the list raises RecordsCountChanged. It is

@@ -7,12 +7,12 @@ Public Class C_PageLabelsEng
     ''' message and returns Nothing.
     ''' </summary>
     Public Function GetPagesLabelsAll() As C_SeznamPagesLabels
-        Dim oForm As New DBPagesLabel
+        Dim oDBPagesLabel As New DBPagesLabel
         Dim tabulka As DataSet
-        Dim Envelopes() As DataRow
+        Dim oRowColl() As DataRow
         GetPagesLabelsAll = Nothing
 
-        tabulka = oForm.GetAllRecords
+        tabulka = oDBPagesLabel.GetAllRecords
         If tabulka Is Nothing Then
             MsgBox("Chyba při plnění daty z datové vrstvy", MsgBoxStyle.Information, "Chyba")
             Exit Function
@@ -20,28 +20,28 @@ Public Class C_PageLabelsEng
 
         GetPagesLabelsAll = New C_SeznamPagesLabels
         'Vybirame z tabulky a vkladame do seznamu
-        Envelopes = tabulka.Tables(0).Select(Nothing, Nothing, DataViewRowState.CurrentRows)
+        oRowColl = tabulka.Tables(0).Select(Nothing, Nothing, DataViewRowState.CurrentRows)
 
-        Dim C_oPageLabels As C_PageLabels
-        Dim tmpRadkaZakazniku As DataRow
-        For Each tmpRadkaZakazniku In Envelopes
-            C_oPageLabels = New C_PageLabels
-            With C_oPageLabels
+        Dim oC_PageLabels As C_PageLabels
+        Dim oRow As DataRow
+        For Each oRow In oRowColl
+            oC_PageLabels = New C_PageLabels
+            With oC_PageLabels
                 ' Page_ID is read outside the Try, so a null or bad value aborts the whole load.
-                .Page_ID = CStr(tmpRadkaZakazniku.Item("Page_ID"))
+                .Page_ID = CStr(oRow.Item("Page_ID"))
                 ' A field that cannot be read leaves the whole record out of the list, so no
                 ' layout with missing sizes or font is offered.
                 Try
-                    .Address = CStr(IIf(IsDBNull(tmpRadkaZakazniku.Item("Address")), "", tmpRadkaZakazniku.Item("Address")))
-                    .PageSizeWidth = CInt(tmpRadkaZakazniku.Item("PageSizeWidth"))
-                    .PageSizeHeight = CInt(tmpRadkaZakazniku.Item("PageSizeHeight"))
-                    .LeftCornerDistanc = CInt(tmpRadkaZakazniku.Item("LeftCornerDistanc"))
-                    .UpCornerDistanc = CInt(tmpRadkaZakazniku.Item("UpCornerDistanc"))
-                    .ColumnsDistanc = CInt(tmpRadkaZakazniku.Item("ColumnsDistanc"))
-                    .RowsDistanc = CInt(tmpRadkaZakazniku.Item("RowsDistanc"))
-                    .ColumnsCount = CInt(tmpRadkaZakazniku.Item("ColumnsCount"))
-                    .RowsCount = CInt(tmpRadkaZakazniku.Item("RowsCount"))
-                    .PageLabelsFont = Me.DeserializeFontObject(CStr(tmpRadkaZakazniku.Item("PageLabelsFont")))
+                    .Address = CStr(IIf(IsDBNull(oRow.Item("Address")), "", oRow.Item("Address")))
+                    .PageSizeWidth = CInt(oRow.Item("PageSizeWidth"))
+                    .PageSizeHeight = CInt(oRow.Item("PageSizeHeight"))
+                    .LeftCornerDistanc = CInt(oRow.Item("LeftCornerDistanc"))
+                    .UpCornerDistanc = CInt(oRow.Item("UpCornerDistanc"))
+                    .ColumnsDistanc = CInt(oRow.Item("ColumnsDistanc"))
+                    .RowsDistanc = CInt(oRow.Item("RowsDistanc"))
+                    .ColumnsCount = CInt(oRow.Item("ColumnsCount"))
+                    .RowsCount = CInt(oRow.Item("RowsCount"))
+                    .PageLabelsFont = Me.DeserializeFontObject(CStr(oRow.Item("PageLabelsFont")))
 
                 Catch ex As Exception
                     Continue For
@@ -52,9 +52,9 @@ Public Class C_PageLabelsEng
                 .IsEdit = False
                 .Parent = GetPagesLabelsAll
             End With
-            GetPagesLabelsAll.Add(C_oPageLabels)
-            C_oPageLabels = Nothing
-        Next tmpRadkaZakazniku
+            GetPagesLabelsAll.Add(oC_PageLabels)
+            oC_PageLabels = Nothing
+        Next oRow
     End Function
 
     ''' <summary>

@@ -126,9 +126,8 @@ Public Class C_ReportLabels
         ' 591. Spacing is divided by 10 first, so it is kept at ten times the margin's unit.
         mKursor.X = ((LeftMargin + (mvarHorizontDistanc / 10) * (poradiHori - 1)) * 100) / 25.4
         mKursor.Y = ((TopMargin + (mvarVerticalDistanc / 10) * (poradiVert - 1)) * 100) / 25.4
-        Dim tmpText As String = mvarReciever
         ' FontReciever must be set before printing, because DrawString throws on a missing font.
-        e.Graphics.DrawString(tmpText, FontReciever, Brushes.Black, mKursor.X, mKursor.Y)
+        e.Graphics.DrawString(mvarReciever, FontReciever, Brushes.Black, mKursor.X, mKursor.Y)
     End Sub
 
     ''' <summary>

@@ -238,9 +238,8 @@ Public Class C_ReportObalky
         'Y-ova pozice aktualniho odsazeni
         mKursor.Y = Me.TopMarginSender * 100 / 25.4
 
-        Dim Polozka As String = Me.Sender
         ' FontSender must be set before printing, because DrawString does not accept a null font.
-        e.Graphics.DrawString(Polozka, Me.FontSender, Brushes.Black, mKursor.X, mKursor.Y)
+        e.Graphics.DrawString(Me.Sender, Me.FontSender, Brushes.Black, mKursor.X, mKursor.Y)
     End Sub
 
     'PRINT RECIEVER CONTACT
@@ -249,9 +248,8 @@ Public Class C_ReportObalky
         mKursor.X = Me.LeftMarginReciever * 100 / 25.4
         'Y-ova pozice aktualniho odsazeni
         mKursor.Y = Me.TopMarginReciever * 100 / 25.4
-        Dim Polozka As String = Me.Receiver
         ' FontReciever must be set before printing, for the same reason as the sender font.
-        e.Graphics.DrawString(Polozka, Me.FontReciever, Brushes.Black, mKursor.X, mKursor.Y)
+        e.Graphics.DrawString(Me.Receiver, Me.FontReciever, Brushes.Black, mKursor.X, mKursor.Y)
     End Sub
 
     'PRINT LOGO
@@ -330,7 +328,7 @@ Public Class clsCfgEnvelopeDB
         If Len(Trim(ConfigFile)) = 0 Then LoadDefaultSettings() : Exit Sub
 
         DocData = New System.IO.FileInfo(ConfigFile)
-        ' If soubor neexistuje, zmìní se jméno a cesta na výchozí hodnoty
+        ' Pokud soubor neexistuje, změní se jméno a cesta na výchozí hodnoty
         If DocData.Exists = False Then LoadDefaultSettings() : Exit Sub
 
         nastavObal.ReadXml(ConfigFile)
@@ -381,7 +379,7 @@ Public Class clsCfgEnvelopeDB
         'Vytvoreni tabulky NASTAVENI do datasetu
         nastavObal.Tables.Add("Nastaveni")
 
-        ' vytvoøení záhlaví tabulky
+        ' vytvoření záhlaví tabulky
         Dim dbTable = nastavObal.Tables("Nastaveni")
         With dbTable
             '--------------------
@@ -533,7 +531,7 @@ Public Class clsCfgLabels
         If Len(Trim(ConfigFile)) = 0 Then LoadDefaultSettings() : Exit Sub
 
         DocData = New System.IO.FileInfo(ConfigFile)
-        ' If soubor neexistuje, zmìní se jméno a cesta na výchozí hodnoty
+        ' Pokud soubor neexistuje, změní se jméno a cesta na výchozí hodnoty
         If DocData.Exists = False Then LoadDefaultSettings() : Exit Sub
 
         nastavObal.ReadXml(ConfigFile)
@@ -595,7 +593,7 @@ Public Class clsCfgLabels
 
         'Vytvoreni tabulky NASTAVENI do datasetu
         nastavObal.Tables.Add("Nastaveni")
-        ' vytvoøení záhlaví tabulky
+        ' vytvoření záhlaví tabulky
         With nastavObal.Tables("Nastaveni")
             '-----------------------------
 

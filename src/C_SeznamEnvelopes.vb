@@ -48,8 +48,8 @@ Public Class C_SeznamEnvelopes
     ''' list: otherwise IndexOf gives -1 and RemoveAt throws after the row is already gone.
     ''' </summary>
     Public Sub Remove(ByRef oTemp As C_Envelope)
-        Dim oForm As New DBEnvelopes
-        oForm.DeletePage(oTemp.Page_ID)
+        Dim oDBEnvelopes As New DBEnvelopes
+        oDBEnvelopes.DeletePage(oTemp.Page_ID)
         RemoveAt(List.IndexOf(oTemp))
         ' The count event fires only for items flagged as deleted.
         If oTemp.IsDeleted Then RaiseEvent RecordsCountChanged()
@@ -84,7 +84,7 @@ Public Class C_SeznamEnvelopes
             Dim tmp As C_Envelope
             For Each tmp In List
                 If tmp.Page_ID = index Then
-                    ItemName = CType(tmp, C_Envelope)
+                    ItemName = tmp
                     Exit Property
                 End If
             Next tmp

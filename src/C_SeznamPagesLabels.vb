@@ -47,8 +47,8 @@ Public Class C_SeznamPagesLabels
     ''' already deleted there, so DeletePage runs a second time for the same Page_ID.
     ''' </summary>
     Public Sub Remove(ByRef oTemp As C_PageLabels)
-        Dim oForm As New DBPagesLabel
-        oForm.DeletePage(oTemp.Page_ID)
+        Dim oDBPagesLabel As New DBPagesLabel
+        oDBPagesLabel.DeletePage(oTemp.Page_ID)
         ' The item must belong to this list. IndexOf returns -1 otherwise, and RemoveAt throws
         ' after the database delete.
         RemoveAt(List.IndexOf(oTemp))
@@ -86,7 +86,7 @@ Public Class C_SeznamPagesLabels
             Dim tmp As C_PageLabels
             For Each tmp In List
                 If tmp.Page_ID = index Then
-                    ItemName = CType(tmp, C_PageLabels)
+                    ItemName = tmp
                     Exit Property
                 End If
             Next tmp

@@ -110,7 +110,7 @@ Public Class frmLabels
         ' back.
         If Not IsNothing(Me.LastTemplate) Then
 
-            Me.FormToTemlate(Me.LastTemplate)
+            Me.FormToTemplate(Me.LastTemplate)
 
             ' If saving the previous template fails, the selection goes back to it so its unsaved
             ' values stay on screen.
@@ -123,7 +123,7 @@ Public Class frmLabels
         End If
 
         Dim tmpSablona As C_PageLabels = Me.cbTemplates.SelectedItem
-        Me.TemlateToForm(tmpSablona)
+        Me.TemplateToForm(tmpSablona)
         Me.LastTemplate = Me.cbTemplates.SelectedItem
 
     End Sub
@@ -215,7 +215,7 @@ Public Class frmLabels
             Exit Sub
         End If
 
-        Me.FormToTemlate(tmpSablona)
+        Me.FormToTemplate(tmpSablona)
 
         Me.oSeznamSablon.Add(tmpSablona)
         tmpSablona.Update()
@@ -298,7 +298,7 @@ Public Class frmLabels
 
     End Sub
 
-    Private Function FormToTemlate(ByRef tmpSablona As C_PageLabels) As Boolean
+    Private Function FormToTemplate(ByRef tmpSablona As C_PageLabels) As Boolean
 
         ' Edit is called only when the template is not already dirty.
         If Not tmpSablona.Dirty Then
@@ -319,7 +319,7 @@ Public Class frmLabels
 
     End Function
 
-    Private Function TemlateToForm(ByRef tmpSablona As C_PageLabels) As Boolean
+    Private Function TemplateToForm(ByRef tmpSablona As C_PageLabels) As Boolean
 
         Me.lblHeightPage.Text = tmpSablona.PageSizeHeight
         Me.HScrollBarHeightPage.Value = tmpSablona.PageSizeHeight
@@ -330,13 +330,13 @@ Public Class frmLabels
         Me.lblTopCorner.Text = tmpSablona.UpCornerDistanc
         Me.HScrollBarTopCorner.Value = tmpSablona.UpCornerDistanc
         Me.lblCountColumns.Text = tmpSablona.ColumnsCount
-        Me.HScrollBarCountColumns.Value = CInt(tmpSablona.ColumnsCount.ToString)
+        Me.HScrollBarCountColumns.Value = tmpSablona.ColumnsCount
         Me.lblCountRows.Text = tmpSablona.RowsCount
-        Me.HScrollBarCountRows.Value = CInt(tmpSablona.RowsCount.ToString)
+        Me.HScrollBarCountRows.Value = tmpSablona.RowsCount
         Me.lblHorizontDistanc.Text = tmpSablona.ColumnsDistanc / 10
-        Me.HScrollBarHorizontDistanc.Value = CInt(tmpSablona.ColumnsDistanc.ToString)
+        Me.HScrollBarHorizontDistanc.Value = tmpSablona.ColumnsDistanc
         Me.lblVerticalDistanc.Text = tmpSablona.RowsDistanc / 10
-        Me.HScrollBarVerticalDistanc.Value = CInt(tmpSablona.RowsDistanc.ToString)
+        Me.HScrollBarVerticalDistanc.Value = tmpSablona.RowsDistanc
         Me.FontReciever = tmpSablona.PageLabelsFont
         Me.tbFontReceiver.Text = Me.FontReciever.ToString
         Me.txtReciever.Text = tmpSablona.Address
@@ -351,11 +351,10 @@ Public Class frmLabels
 
     Private Sub SaveSettings()
 
-        Dim tmpSablona As New C_PageLabels
-        tmpSablona = Me.cbTemplates.SelectedItem
+        Dim tmpSablona As C_PageLabels = Me.cbTemplates.SelectedItem
 
         ' The form is copied into the selected template before the whole list is saved.
-        Me.FormToTemlate(tmpSablona)
+        Me.FormToTemplate(tmpSablona)
         Me.oSeznamSablon.Update()
 
         Me.o_setting.Address = Trim(Me.txtReciever.Text)

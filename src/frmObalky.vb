@@ -21,7 +21,7 @@ Public Class frmObalky
             chkPrintLogo.Checked = False
         End If
         Dim print_form As New PrintPreviewDialog
-        Dim form_mdi As Form
+        Dim form_preview As Form
         ' Nové - Po spustění print preview dialog vlez úplně nahoru (nepřekrývat ikonami a
         ' Taskbar)
         print_form.Document = report
@@ -29,9 +29,9 @@ Public Class frmObalky
         print_form.WindowState = FormWindowState.Maximized
         ' FindForm on a form returns the form itself, so this sets the preview window's caption
         ' and icon.
-        form_mdi = print_form.FindForm
-        form_mdi.Text = "Tisk obálek - prohlížení před tiskem"
-        form_mdi.Icon = Me.Icon '1.1.0.x
+        form_preview = print_form.FindForm
+        form_preview.Text = "Tisk obálek - prohlížení před tiskem"
+        form_preview.Icon = Me.Icon '1.1.0.x
         ' ## PrintDialog ##
         Me.PrintDialog1.PrinterSettings.Copies = VScrollBarCount.Value
         If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -67,18 +67,18 @@ Public Class frmObalky
 
     Private Sub report_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
 
-        Dim nPgWdthPage As Integer = 0
-        Dim nLnftMrgnJstfctn As Integer = 0 ' Je-Li Print Preview
+        Dim nPageWidthShift As Integer = 0
+        Dim nLeftMarginShift As Integer = 0 ' Je-Li Print Preview
         If e.PrintAction = PrintAction.PrintToPrinter Then
             ' Only real printing is shifted. The page-margin scroll value is in millimetres, and
             ' this converts it to hundredths of an inch for the paper width, e.g. 10 mm →
             ' 10*100/25.4 = 393.7 → 394. Preview keeps both values at 0.
-            nPgWdthPage = lblPageLeftMargin.Text * 100 / 25.4
+            nPageWidthShift = lblPageLeftMargin.Text * 100 / 25.4
             ' The same margin stays in millimetres here and is added to the content offsets below,
             ' so text and logo move by the amount the paper was widened.
-            nLnftMrgnJstfctn = lblPageLeftMargin.Text
+            nLeftMarginShift = lblPageLeftMargin.Text
             ' The width is rebuilt from the page size, so printing again from one preview does not widen it twice.
-            report.DefaultPageSettings.PaperSize.Width = IIf(cbRotate90.Checked, lblHeightPage.Text, lblWidthPage.Text) * 100 / 25.4 + nPgWdthPage
+            report.DefaultPageSettings.PaperSize.Width = IIf(cbRotate90.Checked, lblHeightPage.Text, lblWidthPage.Text) * 100 / 25.4 + nPageWidthShift
             ' Posunu rozměr stránek aby to tiskl OK
         End If
 
@@ -92,13 +92,13 @@ Public Class frmObalky
                 .LeftMarginSender = HScrollBarLeftSender.Value
                 ' When rotated, the page-margin shift is added to the top offsets instead of the
                 ' left ones. Keep the logo branch below in step with this.
-                .TopMarginSender = HScrollBarTopSender.Value + nLnftMrgnJstfctn
+                .TopMarginSender = HScrollBarTopSender.Value + nLeftMarginShift
                 .LeftMarginReciever = HScrollBarLeftReceiver.Value
-                .TopMarginReciever = HScrollBarTopReceiver.Value + nLnftMrgnJstfctn
+                .TopMarginReciever = HScrollBarTopReceiver.Value + nLeftMarginShift
             Else
-                .LeftMarginSender = HScrollBarLeftSender.Value + nLnftMrgnJstfctn
+                .LeftMarginSender = HScrollBarLeftSender.Value + nLeftMarginShift
                 .TopMarginSender = HScrollBarTopSender.Value
-                .LeftMarginReciever = HScrollBarLeftReceiver.Value + nLnftMrgnJstfctn
+                .LeftMarginReciever = HScrollBarLeftReceiver.Value + nLeftMarginShift
                 .TopMarginReciever = HScrollBarTopReceiver.Value
             End If
             .FontReciever = FontReciever
@@ -114,9 +114,9 @@ Public Class frmObalky
                     .ImageLogo = PictureBox1.Image
                     If cbRotate90.Checked Then
                         .ImageLogoLeft = HScrollBarLeftImage.Value
-                        .ImageLogoTop = HScrollBarTopImage.Value + nLnftMrgnJstfctn
+                        .ImageLogoTop = HScrollBarTopImage.Value + nLeftMarginShift
                     Else
-                        .ImageLogoLeft = HScrollBarLeftImage.Value + nLnftMrgnJstfctn
+                        .ImageLogoLeft = HScrollBarLeftImage.Value + nLeftMarginShift
                         .ImageLogoTop = HScrollBarTopImage.Value
                     End If
                     .ImageLogoWidth = HScrollBarWidthImage.Value
@@ -217,25 +217,25 @@ Public Class frmObalky
 
     Private Sub btnNewEnvelope_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewEnvelope.Click
 
-        Dim tmpAddedESnv As C_Envelope = New C_Envelope
-        tmpAddedESnv.IsNew = True  ' Nutno původní na false - Public Function Edit
+        Dim tmpAddedEnvelope As C_Envelope = New C_Envelope
+        tmpAddedEnvelope.IsNew = True  ' Nutno původní na false - Public Function Edit
         ' InputBox returns an empty string on Cancel, so cancelling takes the empty-name exit.
-        tmpAddedESnv.Page_ID = InputBox("Get Unique Template Name (zadej unikátní název):")
-        If String.IsNullOrEmpty(tmpAddedESnv.Page_ID) Then
+        tmpAddedEnvelope.Page_ID = InputBox("Get Unique Template Name (zadej unikátní název):")
+        If String.IsNullOrEmpty(tmpAddedEnvelope.Page_ID) Then
             MsgBox("Use String Not Empty !", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        If Not oSeznamEnvelopes.IsUnique(tmpAddedESnv) Then
+        If Not oSeznamEnvelopes.IsUnique(tmpAddedEnvelope) Then
             MsgBox("String Is Not Unique !", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
 
         ' Uložení aktuálního formu
-        FormToEnvelope(tmpAddedESnv)
-        oSeznamEnvelopes.Add(tmpAddedESnv)
-        tmpAddedESnv.Update()
+        FormToEnvelope(tmpAddedEnvelope)
+        oSeznamEnvelopes.Add(tmpAddedEnvelope)
+        tmpAddedEnvelope.Update()
 
-        cbEnvelopes.SelectedItem = tmpAddedESnv
+        cbEnvelopes.SelectedItem = tmpAddedEnvelope
 
     End Sub
 
@@ -343,10 +343,7 @@ Public Class frmObalky
 
     Private Sub btnSaveSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveSettings.Click
 
-        Dim tmpLastEnvelope As C_Envelope = New C_Envelope
-        ' The new C_Envelope is replaced at once by the selected template, so the form is written
-        ' into that template.
-        tmpLastEnvelope = cbEnvelopes.SelectedItem
+        Dim tmpLastEnvelope As C_Envelope = cbEnvelopes.SelectedItem
         FormToEnvelope(tmpLastEnvelope)
         oSeznamEnvelopes.Update()
 
