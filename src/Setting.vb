@@ -208,10 +208,10 @@ Public Class Setting
     End Sub
 
     Public Sub SaveSetting()
-        Dim n As New DB_setting
+        Dim dbo As New DB_setting
         ' Argument order must match DB_setting.Update. The accounting year comes last, after
         ' SpisovaZnacka, not in property order.
-        n.Update(mvarICO, mvarDICO, mvarNazevFirmy, mvarUlice, mvarCP, mvarMesto, mvarPSC, mvarCisloUctu, mvarKodBanky, mvarNazevBanky, mvarCisloFaktury, mvarCisloStitku, mvarUvodniTextFaktury, mvarSpisovaZnacka, mvarUcetniRok)
+        dbo.Update(mvarICO, mvarDICO, mvarNazevFirmy, mvarUlice, mvarCP, mvarMesto, mvarPSC, mvarCisloUctu, mvarKodBanky, mvarNazevBanky, mvarCisloFaktury, mvarCisloStitku, mvarUvodniTextFaktury, mvarSpisovaZnacka, mvarUcetniRok)
 
     End Sub
 

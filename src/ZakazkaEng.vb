@@ -103,7 +103,7 @@ Public Class ZakazkaEng
     ''' The argument is passed unchanged to DB_zakazka.GetZakazkaByYEAR, and rows are handled as in
     ''' the other loaders.
     ''' </summary>
-    Public Function GetZakazkaByYear(ByRef IDFirmy As String) As ZakazkaList
+    Public Function GetZakazkaByYear(ByRef Rok As String) As ZakazkaList
         Dim _DB As New DB_zakazka
         Dim _dr As System.Data.DataRow
         Dim _radky As DataRow()
@@ -111,7 +111,7 @@ Public Class ZakazkaEng
         Dim Zakazky As ZakazkaList = Nothing
         Dim o As Zakazka
 
-        ds = _DB.GetZakazkaByYEAR(IDFirmy)
+        ds = _DB.GetZakazkaByYEAR(Rok)
         If ds Is Nothing Then
             MsgBox("Chyba při plnění daty z datové vrstvy", MsgBoxStyle.Information, "Chyba")
             Return Nothing

@@ -232,14 +232,14 @@ Public Class frmFaktury_polozka
 
     Private Sub btnVyberPolozkyFaktury_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVyberPolozkyFaktury.Click
         Dim frm As New frmVyberPolozkyFaktury()
-        Dim tmpPolozkyPoptavky As ZakazkaList
-        Dim tmpPolozkaZakazky As Zakazka
+        Dim tmpVolneZakazky As ZakazkaList
+        Dim tmpZakazka As Zakazka
         Dim tmpCena As Double = 0.0
 
-        tmpPolozkyPoptavky = (New ZakazkaEng).GetVolneZakazkyByIDFirmy(oFaktura.ZakaznikID)
+        tmpVolneZakazky = (New ZakazkaEng).GetVolneZakazkyByIDFirmy(oFaktura.ZakaznikID)
 
         frm.VybranePolozky = oZakazkaList
-        frm.PolozkyKVyberu = tmpPolozkyPoptavky
+        frm.PolozkyKVyberu = tmpVolneZakazky
 
         ' The dialog result is not checked, so the flags it sets are saved whichever way it
         ' closes.
@@ -248,21 +248,21 @@ Public Class frmFaktury_polozka
 
         'U vsech Zakazek, ktere byly vyjmuty z faktury, ulozim zmenu
         'proto musim projit vsechny Zakazky a updatovat ty zmenene Typu vyjmute
-        For Each tmpPolozkaZakazky In tmpPolozkyPoptavky
-            If tmpPolozkaZakazky.VyjmutoZFaktury Then
-                tmpPolozkaZakazky.Update()
+        For Each tmpZakazka In tmpVolneZakazky
+            If tmpZakazka.VyjmutoZFaktury Then
+                tmpZakazka.Update()
             End If
         Next
         'U vsech Zakazek, ktere byly pridany do faktury, nastavim vazbu na Fakturu
         'a zaroven sectu cenu vsech polozek faktury
-        For Each tmpPolozkaZakazky In oZakazkaList
-            If tmpPolozkaZakazky.PridanoDoFaktury Then
-                tmpPolozkaZakazky.Faktura = oFaktura
-                tmpPolozkaZakazky.Update()
+        For Each tmpZakazka In oZakazkaList
+            If tmpZakazka.PridanoDoFaktury Then
+                tmpZakazka.Faktura = oFaktura
+                tmpZakazka.Update()
             End If
             ' The total counts every order in the list, not just the ones added now. For example,
             ' 1200 + 800 gives 2000.
-            tmpCena = tmpCena + tmpPolozkaZakazky.Cena
+            tmpCena = tmpCena + tmpZakazka.Cena
         Next
         txtCena.Text = tmpCena
 

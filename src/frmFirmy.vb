@@ -3,7 +3,7 @@ Public Class frmFirmy
     Dim tmpCompanyList As CompanyList
 
 
-    Private Sub frmPacienti_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmFirmy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim oEngine As New CompanyEng
 
         tmpCompanyList = oEngine.GetZakazniciAll(False)

@@ -14,7 +14,7 @@ Public Class frmFirmy_polozka
     End Enum
 
 
-    Private Sub frmPacienti_polozka_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmFirmy_polozka_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Bound before the mode checks, so oMember must be set before the form loads. Edits in
         ' this box reach oMember directly, not through LoadFromForm; FormReadOnly locks it.

@@ -17,14 +17,14 @@ Public Class frmMaterial
     Private Sub OpenToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripButton.Click
         'Edit
         Dim frmPolozka As frmMaterial_polozka
-        Dim tmpCurrent As BindingManagerBase
+        Dim oBM As BindingManagerBase
 
         frmPolozka = New frmMaterial_polozka
         frmPolozka.Rezim = frmMaterial_polozka.Rezimy.Edit
         ' This is the grid's own currency manager, so Current is the selected row; it needs a row,
         ' hence the disabled buttons on an empty list.
-        tmpCurrent = Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
-        frmPolozka.oMaterial = CType(tmpCurrent.Current, Material)
+        oBM = Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
+        frmPolozka.oMaterial = CType(oBM.Current, Material)
 
 
         If frmPolozka.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -38,12 +38,12 @@ Public Class frmMaterial
     Private Sub DeleteToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteToolStripButton.Click
         'Delete
         Dim frmPolozka As frmMaterial_polozka
-        Dim tmpCurrent As BindingManagerBase
+        Dim oBM As BindingManagerBase
 
         frmPolozka = New frmMaterial_polozka
         frmPolozka.Rezim = frmMaterial_polozka.Rezimy.Delete
-        tmpCurrent = Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
-        frmPolozka.oMaterial = CType(tmpCurrent.Current, Material)
+        oBM = Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
+        frmPolozka.oMaterial = CType(oBM.Current, Material)
 
         If frmPolozka.ShowDialog = Windows.Forms.DialogResult.OK Then
             DataGridView1.Refresh()
@@ -71,12 +71,12 @@ Public Class frmMaterial
     Private Sub ViewToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ViewToolStripButton.Click
         'View
         Dim frmPolozka As frmMaterial_polozka
-        Dim tmpCurrent As BindingManagerBase
+        Dim oBM As BindingManagerBase
 
         frmPolozka = New frmMaterial_polozka
         frmPolozka.Rezim = frmMaterial_polozka.Rezimy.View
-        tmpCurrent = Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
-        frmPolozka.oMaterial = CType(tmpCurrent.Current, Material)
+        oBM = Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
+        frmPolozka.oMaterial = CType(oBM.Current, Material)
 
         If frmPolozka.ShowDialog = Windows.Forms.DialogResult.OK Then
             DataGridView1.Refresh()

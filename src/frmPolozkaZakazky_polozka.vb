@@ -93,13 +93,13 @@ Public Class frmPolozkaZakazky_polozka
 
     'vyber vyrobku
     Private Sub btnVyberVyrobek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVyberVyrobek.Click
-        Dim vyrobek As frmVyberVyrobek = New frmVyberVyrobek
+        Dim VyrobekVyber As frmVyberVyrobek = New frmVyberVyrobek
         If oPolozkaZakazky.VyrobekID <> "" Then
-            vyrobek.DefaultMember = oPolozkaZakazky.Vyrobek 'pokud uz neco mam nactene tak to ulozim jako default 
+            VyrobekVyber.DefaultMember = oPolozkaZakazky.Vyrobek 'pokud uz neco mam nactene tak to ulozim jako default 
         End If
         ' On cancel, the fields and the selected product stay as they were.
-        If vyrobek.ShowDialog = Windows.Forms.DialogResult.OK Then
-            oPolozkaZakazky.Vyrobek = vyrobek.SelectedMember
+        If VyrobekVyber.ShowDialog = Windows.Forms.DialogResult.OK Then
+            oPolozkaZakazky.Vyrobek = VyrobekVyber.SelectedMember
             txtNazevVyrobku.Text = oPolozkaZakazky.Vyrobek.Nazev
             txtKod.Text = oPolozkaZakazky.Vyrobek.ID
             ' Setting the price raises its TextChanged, which recomputes the total.

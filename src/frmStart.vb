@@ -90,7 +90,7 @@ Public Class frmStart
         oForm.oZakazka = New Zakazka
         oForm.oZakazka.IsNew = True
         ' New orders start in state 0.
-        oForm.oZakazka.Stav = CInt("0")
+        oForm.oZakazka.Stav = 0
         ' Links the new order to the list bound to the grid. After OK the grid is only refreshed,
         ' not rebound.
         oForm.oZakazka.Parent = Me.tmpFormList
@@ -303,13 +303,13 @@ Public Class frmStart
     ''' is cancelled, ROK stays as the new report object sets it.
     ''' </summary>
     Private Sub report_BeginPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles report.BeginPrint
-        Dim onextLeft As Integer = 0
-        Dim onextTop As Integer = 0
+        Dim iColSpace As Integer = 0
+        Dim iRowSpace As Integer = 0
         Dim bm As BindingManagerBase
 
         If e.PrintAction = Printing.PrintAction.PrintToPrinter Then
-            onextLeft = 39 * 1
-            onextTop = 10 * 1
+            iColSpace = 39
+            iRowSpace = 10
         End If
         bm = Me.DataGridView1.BindingContext(Me.DataGridView1.DataSource, Me.DataGridView1.DataMember)
 

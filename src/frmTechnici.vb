@@ -1,7 +1,7 @@
 Public Class frmTechnici
     Dim tmpFormList As TechnikList
 
-    Private Sub frmPacienti_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTechnici_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim tmpFormEng As TechnikEng = New TechnikEng()
         tmpFormList = tmpFormEng.GetTechnikAll
         ' Must be set before DataSource. Otherwise the grid adds a column for every public
@@ -15,13 +15,13 @@ Public Class frmTechnici
         Dim frm As New frmTechnici_polozka
         frm.Rezim = frmTechnici_polozka.Rezimy.Edit
 
-        Dim oEvMngr As BindingManagerBase
+        Dim oBM As BindingManagerBase
 
         ' The same DataSource and DataMember pair returns the manager the grid itself uses, so
         ' Current is the selected row's Technik.
-        oEvMngr = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
+        oBM = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
 
-        frm.oTechnik = CType(oEvMngr.Current, Technik)
+        frm.oTechnik = CType(oBM.Current, Technik)
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Refresh only repaints the grid. It does not reload the list from TechnikEng.
             DataGridView1.Refresh()
@@ -43,11 +43,11 @@ Public Class frmTechnici
         Dim frm As New frmTechnici_polozka
         frm.Rezim = frmTechnici_polozka.Rezimy.Delete
 
-        Dim oEvMngr As BindingManagerBase
+        Dim oBM As BindingManagerBase
 
-        oEvMngr = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
+        oBM = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
 
-        frm.oTechnik = CType(oEvMngr.Current, Technik)
+        frm.oTechnik = CType(oBM.Current, Technik)
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             DataGridView1.Refresh()
         End If
@@ -57,11 +57,11 @@ Public Class frmTechnici
         Dim frm As New frmTechnici_polozka
         frm.Rezim = frmTechnici_polozka.Rezimy.View
 
-        Dim oEvMngr As BindingManagerBase
+        Dim oBM As BindingManagerBase
 
-        oEvMngr = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
+        oBM = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
 
-        frm.oTechnik = CType(oEvMngr.Current, Technik)
+        frm.oTechnik = CType(oBM.Current, Technik)
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             DataGridView1.Refresh()
         End If

@@ -72,11 +72,11 @@ Public Class frmVyberTechnika
 
         ' Up and Down move the binding position, and with it the grid row, while focus stays in
         ' the text box.
-        If e.KeyCode = DirectCast(Keys.Down, Keys) Then
+        If e.KeyCode = Keys.Down Then
             oCm.Position = oCm.Position + 1
         End If
 
-        If e.KeyCode = DirectCast(Keys.Up, Keys) Then
+        If e.KeyCode = Keys.Up Then
             oCm.Position = oCm.Position - 1
         End If
 

@@ -75,11 +75,11 @@ Public Class frmVyberVyrobek
 
         ' Up and Down move the binding position, and with it the grid row, while focus stays in
         ' the text box.
-        If e.KeyCode = DirectCast(Keys.Down, Keys) Then
+        If e.KeyCode = Keys.Down Then
             oCm.Position = oCm.Position + 1
         End If
 
-        If e.KeyCode = DirectCast(Keys.Up, Keys) Then
+        If e.KeyCode = Keys.Up Then
             oCm.Position = oCm.Position - 1
         End If
 
@@ -87,7 +87,7 @@ Public Class frmVyberVyrobek
 
     Private Sub txtKodVyrobku_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtKodVyrobku.KeyUp
         ' Enter in the code box confirms the current row, the same way a double-click does.
-        If e.KeyCode = DirectCast(Keys.Enter, Keys) Then
+        If e.KeyCode = Keys.Enter Then
             cmdOK_Click(sender, e)
             Me.DialogResult = DialogResult.OK
             Me.Close()

@@ -31,8 +31,7 @@ Public Class frmVyrobky
         ' The currency manager's Current is the selected row's product. The dialog receives that
         ' same object, not a fresh copy.
         cm = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
-        Dim eng As Vyrobek = cm.Current
-        frm.oVyrobek = eng
+        frm.oVyrobek = cm.Current
         If (frm.ShowDialog = Windows.Forms.DialogResult.OK) Then
             DataGridView1.Refresh()
         End If
@@ -43,8 +42,7 @@ Public Class frmVyrobky
         frm.Rezim = frmVyrobky_polozka.Rezimy.View
         Dim cm As BindingManagerBase
         cm = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
-        Dim eng As Vyrobek = cm.Current
-        frm.oVyrobek = eng
+        frm.oVyrobek = cm.Current
         If (frm.ShowDialog = Windows.Forms.DialogResult.OK) Then
             DataGridView1.Refresh()
         End If
@@ -55,8 +53,7 @@ Public Class frmVyrobky
         frm.Rezim = frmVyrobky_polozka.Rezimy.Delete
         Dim cm As BindingManagerBase
         cm = DataGridView1.BindingContext(DataGridView1.DataSource, DataGridView1.DataMember)
-        Dim eng As Vyrobek = cm.Current
-        frm.oVyrobek = eng
+        frm.oVyrobek = cm.Current
         If (frm.ShowDialog = Windows.Forms.DialogResult.OK) Then
             DataGridView1.Refresh()
         End If

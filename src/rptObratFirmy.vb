@@ -233,7 +233,7 @@ Public Class rptObratFirmy
    Sub TiskHodnot(ByRef e As System.Drawing.Printing.PrintPageEventArgs)
 
 
-      Dim MyRedPen As New Pen(Color.Blue)
+      Dim MyBluePen As New Pen(Color.Blue)
       Dim myBrush As New SolidBrush(Color.AliceBlue)
       Barvy(1) = Color.AliceBlue
       Barvy(2) = Color.Brown
@@ -259,10 +259,10 @@ Public Class rptObratFirmy
          ' Each bar starts 7 mm above its label and is 16 mm tall, leaving 4 mm between months.
          ' Its length is Mesic(i) / mm_odpovida mm, so 35,000 at 250 per mm gives 140 mm.
          e.Graphics.FillRectangle(myBrush, mmTOinch(Me.LeftPageMargin + 31), mmTOinch(Me.TopPageMargin - 7 + (13 - i) * VyskaRadku), mmTOinch(CInt(Mesic(i) / mm_odpovida)), mmTOinch(16))
-         e.Graphics.DrawRectangle(MyRedPen, mmTOinch(Me.LeftPageMargin + 31), mmTOinch(Me.TopPageMargin - 7 + (13 - i) * VyskaRadku), mmTOinch(CInt(Mesic(i) / mm_odpovida)), mmTOinch(16))
+         e.Graphics.DrawRectangle(MyBluePen, mmTOinch(Me.LeftPageMargin + 31), mmTOinch(Me.TopPageMargin - 7 + (13 - i) * VyskaRadku), mmTOinch(CInt(Mesic(i) / mm_odpovida)), mmTOinch(16))
 
       Next
-      MyRedPen.Dispose()
+      MyBluePen.Dispose()
       myBrush.Dispose()
 
 
@@ -273,8 +273,8 @@ Public Class rptObratFirmy
    Private Sub Vypocet()
 
       Dim pom, max As Integer
-      Dim oFaktura As New FakturaEng
-      oSeznamVydanychFaktur = oFaktura.GetFakturaByYear(ROK)
+      Dim oFakturaEng As New FakturaEng
+      oSeznamVydanychFaktur = oFakturaEng.GetFakturaByYear(ROK)
 
       ReDim Mesic(12)
       For Each o As Faktura In oSeznamVydanychFaktur

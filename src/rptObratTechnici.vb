@@ -230,7 +230,7 @@ Public Class rptObratTechnici
 
 
       Dim i As Integer
-      Dim MyRedPen As New Pen(Color.Blue)
+      Dim MyBluePen As New Pen(Color.Blue)
       Dim myBrush As New SolidBrush(Color.AliceBlue)
       Barvy(1) = Color.AliceBlue
       Barvy(2) = Color.Brown
@@ -247,12 +247,12 @@ Public Class rptObratTechnici
 
       For j = 1 To 12
          i = 1
-         For Each pList As TechnikObrat In Technik
+         For Each oObrat As TechnikObrat In Technik
             ' The colour follows the technician's position, so a technician keeps the same colour
             ' in every month. Barvy has slots 1 to 12 only, so from the 13th technician the colours
             ' repeat.
             myBrush.Color = Barvy((i - 1) Mod 12 + 1)
-            Dim s As String = pList.Mesic(j).ToString("#,##0.00")
+            Dim s As String = oObrat.Mesic(j).ToString("#,##0.00")
             Dim w As Integer = e.Graphics.MeasureString(s, FontArial12Bold).Width
             ' Strip i of month j starts 7 mm above the month label, plus (i - 1) strip heights.
             ' The strips fill the whole 20 mm row, so adjacent months touch. The width is measured
@@ -261,15 +261,15 @@ Public Class rptObratTechnici
             e.Graphics.DrawString(s, FontArial12Bold, Brushes.Black, mmTOinch(Me.LeftPageMargin + 182) - w + 50, mmTOinch(Me.TopPageMargin - 7 + (13 - j) * VyskaRadku + (i - 1) * VyskaObdelnika))
             ' The length uses one scale for all strips, so they compare across technicians and
             ' months.
-            e.Graphics.FillRectangle(myBrush, mmTOinch(Me.LeftPageMargin + 31), mmTOinch(Me.TopPageMargin - 7 + (13 - j) * VyskaRadku + (i - 1) * VyskaObdelnika), mmTOinch(CInt(pList.Mesic(j) / mm_odpovida)), mmTOinch(VyskaObdelnika))
-            e.Graphics.DrawRectangle(MyRedPen, mmTOinch(Me.LeftPageMargin + 31), mmTOinch(Me.TopPageMargin - 7 + (13 - j) * VyskaRadku + (i - 1) * VyskaObdelnika), mmTOinch(CInt(pList.Mesic(j) / mm_odpovida)), mmTOinch(VyskaObdelnika))
+            e.Graphics.FillRectangle(myBrush, mmTOinch(Me.LeftPageMargin + 31), mmTOinch(Me.TopPageMargin - 7 + (13 - j) * VyskaRadku + (i - 1) * VyskaObdelnika), mmTOinch(CInt(oObrat.Mesic(j) / mm_odpovida)), mmTOinch(VyskaObdelnika))
+            e.Graphics.DrawRectangle(MyBluePen, mmTOinch(Me.LeftPageMargin + 31), mmTOinch(Me.TopPageMargin - 7 + (13 - j) * VyskaRadku + (i - 1) * VyskaObdelnika), mmTOinch(CInt(oObrat.Mesic(j) / mm_odpovida)), mmTOinch(VyskaObdelnika))
             ' The name is printed in 8 pt, 1 mm inside the strip start, so a zero-length strip
             ' still shows whose it is.
-            e.Graphics.DrawString(pList.Jmeno, FontArial8, Brushes.Black, mmTOinch(Me.LeftPageMargin + 32), mmTOinch(Me.TopPageMargin - 7 + (13 - j) * VyskaRadku + (i - 1) * VyskaObdelnika))
+            e.Graphics.DrawString(oObrat.Jmeno, FontArial8, Brushes.Black, mmTOinch(Me.LeftPageMargin + 32), mmTOinch(Me.TopPageMargin - 7 + (13 - j) * VyskaRadku + (i - 1) * VyskaObdelnika))
             i += 1
          Next
       Next
-      MyRedPen.Dispose()
+      MyBluePen.Dispose()
       myBrush.Dispose()
 
    End Sub
@@ -281,16 +281,16 @@ Public Class rptObratTechnici
 
       Dim max, i, j, k As Integer
       max = 0
-      Dim oTEngineer As TechnikEng
-      Dim oZEngineer As New ZakazkaEng
+      Dim oTechnikEng As TechnikEng
+      Dim oZakazkaEng As New ZakazkaEng
 
       ' Orders are read once per call. The scan below runs technicians times orders.
-      oSeznamZakazek = oZEngineer.GetZakazkaByYear(ROK)
+      oSeznamZakazek = oZakazkaEng.GetZakazkaByYear(ROK)
 
       'Spočítám použité zdroje pro dané měsíce
 
-      oTEngineer = New TechnikEng
-      oSeznamTechniku = oTEngineer.GetTechnikAll()
+      oTechnikEng = New TechnikEng
+      oSeznamTechniku = oTechnikEng.GetTechnikAll()
       ' With no technicians this gives an empty array, and TiskHodnot draws no strips.
       ReDim Technik(oSeznamTechniku.Count - 1)
 
