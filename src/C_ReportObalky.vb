@@ -524,7 +524,7 @@ Public Class clsCfgLabels
 
     Public Sub Load(ByVal ConfigFile As String)
 
-        Dim nastavObal As New DataSet
+        Dim nastavStitku As New DataSet
         Dim DocData As System.IO.FileInfo
         Dim fontConvertor As New FontConverter()
 
@@ -534,11 +534,11 @@ Public Class clsCfgLabels
         ' Pokud soubor neexistuje, změní se jméno a cesta na výchozí hodnoty
         If DocData.Exists = False Then LoadDefaultSettings() : Exit Sub
 
-        nastavObal.ReadXml(ConfigFile)
+        nastavStitku.ReadXml(ConfigFile)
 
         ' Unlike the envelope settings, there is no Try here. A missing table, column or value
         ' throws to the caller and leaves earlier fields already overwritten.
-        With nastavObal.Tables("Nastaveni")
+        With nastavStitku.Tables("Nastaveni")
             mvar_Last_Used_ID = (.Rows(0)("Last_Used_ID"))
             mvar_Address = (.Rows(0)("Address"))
             ' The XML holds every value as text. Assigning it to the Integer field converts it
@@ -580,7 +580,7 @@ Public Class clsCfgLabels
 
     Public Sub Save(ByVal ConfigFile As String)
 
-        Dim nastavObal As New DataSet
+        Dim nastavStitku As New DataSet
         Dim RowNastaveni As DataRow
 
         ' An empty name only shows a message and returns, so nothing is written and the caller is
@@ -592,9 +592,9 @@ Public Class clsCfgLabels
         End If
 
         'Vytvoreni tabulky NASTAVENI do datasetu
-        nastavObal.Tables.Add("Nastaveni")
+        nastavStitku.Tables.Add("Nastaveni")
         ' vytvoření záhlaví tabulky
-        With nastavObal.Tables("Nastaveni")
+        With nastavStitku.Tables("Nastaveni")
             '-----------------------------
 
             .Columns.Add("Last_Used_ID")
@@ -634,7 +634,7 @@ Public Class clsCfgLabels
         RowNastaveni("PageLabelsFont") = SerializeFontObject(Me.mvar_PageLabelsFont)
 
 
-        nastavObal.WriteXml(ConfigFile)
+        nastavStitku.WriteXml(ConfigFile)
 
     End Sub
 
