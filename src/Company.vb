@@ -66,8 +66,8 @@ Public Class Company
             Parent = mvarParent
         End Get
         Set(ByVal vData As CompanyList)
-            ' Can be set only once. A second assignment raises vbObjectError + 32144, so the owning list
-            ' cannot change.
+            ' Can be set only once. A second assignment raises vbObjectError + 32144, so the owning
+            ' list cannot change.
             If mvarParent Is Nothing Then
                 'set the value
                 mvarParent = vData
